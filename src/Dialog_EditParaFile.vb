@@ -43,7 +43,7 @@ Public Class Dialog_EditParaFile
             End If
             ' A bound that starts with "P" names another parameter, whose current value becomes
             ' this bound.
-            If Left(Trim(CurrentEditDrive.Para(M, P).Min), 1) = "P" Then
+            If Strings.Left(Trim(CurrentEditDrive.Para(M, P).Min), 1) = "P" Then
                 Dim ig As Int16, ii As Int16
                 Dim mss As String = Trim(CurrentEditDrive.Para(M, P).Min)
                 DropGroupIndex(mss, ig, ii)
@@ -51,7 +51,7 @@ Public Class Dialog_EditParaFile
             Else
                 TextBox_Min.Text = CurrentEditDrive.Para(M, P).Min
             End If
-            If Left(Trim(CurrentEditDrive.Para(M, P).Max), 1) = "P" Then
+            If Strings.Left(Trim(CurrentEditDrive.Para(M, P).Max), 1) = "P" Then
                 Dim ig As Int16, ii As Int16
                 Dim mss As String = Trim(CurrentEditDrive.Para(M, P).Max)
                 DropGroupIndex(mss, ig, ii)

@@ -90,7 +90,7 @@ Public Class Dialog_SetValue
 
             ' A Min or Max that starts with "P" names another parameter. Its live value is read
             ' from the drive, with the group offset by 240 for the read.
-            If Left(Trim(CurrentDrive.Para(M, P).Min), 1) = "P" Then
+            If Strings.Left(Trim(CurrentDrive.Para(M, P).Min), 1) = "P" Then
 
                 DropGroupIndex(Trim(CurrentDrive.Para(M, P).Min), gg, ii)
                 subGroup = gg + 240 : subPara = ii
@@ -105,7 +105,7 @@ Public Class Dialog_SetValue
                 TextBox_Min.Text = CurrentDrive.Para(M, P).Min
             End If
 
-            If Left(Trim(CurrentDrive.Para(M, P).Max), 1) = "P" Then
+            If Strings.Left(Trim(CurrentDrive.Para(M, P).Max), 1) = "P" Then
                 DropGroupIndex(Trim(CurrentDrive.Para(M, P).Max), gg, ii)
                 subGroup = gg + 240 : subPara = ii
                 MinMax = ReadDriveFunc(CurrentDrive.Address, subGroup, subPara)

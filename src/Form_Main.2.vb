@@ -107,15 +107,15 @@ Partial Public Class Form_Main
             ' This remembers whether polling was on, pauses it while the modal dialog is open, and
             ' then restores that state. If ShowDialog throws, the restore line is skipped and
             ' polling stays off.
-            bResume = Form_Main.Timer_ReadStatus.Enabled
-            Form_Main.Timer_ReadStatus.Enabled = False
+            bResume = Me.Timer_ReadStatus.Enabled
+            Me.Timer_ReadStatus.Enabled = False
             Dialog_Download.ListView_Parameters.Items.Clear()
             ' Unlike the toolbar Open button, this runs the download dialog's file-open handler
             ' first, so the file is picked before the dialog is shown.
             Call Dialog_Download.Button_OpenFile_Click(Dialog_Download.Button_OpenFile, New EventArgs)
             Dialog_Download.Text = "Open Parameter File"
             Dialog_Download.ShowDialog()
-            Form_Main.Timer_ReadStatus.Enabled = bResume
+            Me.Timer_ReadStatus.Enabled = bResume
 
         Catch ex As Exception
             MessageBox.Show(Me, ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -140,22 +140,22 @@ Partial Public Class Form_Main
 
             ' This acts only when the item is unchecked. The item is checked before the dialog
             ' opens and unchecked again if the dialog is not confirmed with OK.
-            If Form_Main.ToolStripMenuItem_Online.CheckState = CheckState.Unchecked Then
-                Form_Main.ToolStripMenuItem_Online.Checked = True
+            If Me.ToolStripMenuItem_Online.CheckState = CheckState.Unchecked Then
+                Me.ToolStripMenuItem_Online.Checked = True
                 Dialog_CommsSetting.ShowDialog()
 
                 ' This reads the result from the dialog's DialogResult property instead of from
                 ' ShowDialog's return value; both hold the same result after the dialog closes.
                 If Dialog_CommsSetting.DialogResult = Windows.Forms.DialogResult.OK Then
-                    Form_Main.ToolStripMenuItem_Offline.Checked = False
-                    Form_Main.ToolStripButton_Online.Visible = True
+                    Me.ToolStripMenuItem_Offline.Checked = False
+                    Me.ToolStripButton_Online.Visible = True
 
-                    Form_Main.ToolStripButton_Offline.Visible = False
+                    Me.ToolStripButton_Offline.Visible = False
                     IsOffline = False
                     Call SetOnline(True)
                 Else
-                    Form_Main.ToolStripMenuItem_Online.Checked = False
-                    Form_Main.ToolStripMenuItem_Offline.Checked = True
+                    Me.ToolStripMenuItem_Online.Checked = False
+                    Me.ToolStripMenuItem_Offline.Checked = True
                 End If
             End If
 
@@ -171,11 +171,11 @@ Partial Public Class Form_Main
         Try
             ' Going offline is done only once. Clicking the item while it is already checked does
             ' nothing.
-            If Form_Main.ToolStripMenuItem_Offline.CheckState = CheckState.Unchecked Then
-                Form_Main.ToolStripMenuItem_Offline.Checked = True
-                Form_Main.ToolStripMenuItem_Online.Checked = False
-                Form_Main.ToolStripButton_Offline.Visible = True
-                Form_Main.ToolStripButton_Online.Visible = False
+            If Me.ToolStripMenuItem_Offline.CheckState = CheckState.Unchecked Then
+                Me.ToolStripMenuItem_Offline.Checked = True
+                Me.ToolStripMenuItem_Online.Checked = False
+                Me.ToolStripButton_Offline.Visible = True
+                Me.ToolStripButton_Online.Visible = False
                 IsOffline = True
                 Call SetOnline(False)
             End If
@@ -224,44 +224,44 @@ Partial Public Class Form_Main
                 Drv = TreeView_DriveList.SelectedNode.Tag
                 ' FindString matches by prefix and returns the first hit, or -1. RemoveAt(-1)
                 ' throws, which the Catch reports.
-                idx = Form_Main.ComboBox_ControlDriveAddress.FindString(Drv.Desc)
+                idx = Me.ComboBox_ControlDriveAddress.FindString(Drv.Desc)
                 ' If the removed entry was the selected one, the selection moves to index 0 before
                 ' removal, so the box does not point at a removed item.
-                If Form_Main.ComboBox_ControlDriveAddress.SelectedIndex = idx Then
-                    Form_Main.ComboBox_ControlDriveAddress.SelectedIndex = 0
+                If Me.ComboBox_ControlDriveAddress.SelectedIndex = idx Then
+                    Me.ComboBox_ControlDriveAddress.SelectedIndex = 0
                 End If
-                Form_Main.ComboBox_ControlDriveAddress.Items.RemoveAt(idx)
-                idx = Form_Main.ComboBox_MonitorDrive1.FindString(Drv.Desc)
-                If Form_Main.ComboBox_MonitorDrive1.SelectedIndex = idx Then
-                    Form_Main.ComboBox_MonitorDrive1.SelectedIndex = 0
-                    Form_Main.ListView_RunStatus.Items.Clear()
+                Me.ComboBox_ControlDriveAddress.Items.RemoveAt(idx)
+                idx = Me.ComboBox_MonitorDrive1.FindString(Drv.Desc)
+                If Me.ComboBox_MonitorDrive1.SelectedIndex = idx Then
+                    Me.ComboBox_MonitorDrive1.SelectedIndex = 0
+                    Me.ListView_RunStatus.Items.Clear()
                 End If
-                Form_Main.ComboBox_MonitorDrive1.Items.RemoveAt(idx)
+                Me.ComboBox_MonitorDrive1.Items.RemoveAt(idx)
 
                 ' Drives are matched by Address, not by object. Removing the drive currently shown
                 ' clears its parameter list and labels.
                 If Drv.Address = Module_VarDeclaration.CurrentDrive.Address Then
-                    Form_Main.ListView_Parameters.Items.Clear()
+                    Me.ListView_Parameters.Items.Clear()
                     ' This assumes ListView_CurrentDrive always holds at least one item.
-                    Form_Main.ListView_CurrentDrive.Items(0).Text = "【000】Inverter0:Disconnected"
-                    Form_Main.ToolStripStatusLabel_CurrentDrive.Text = "【000】Inverter0:Disconnected"
+                    Me.ListView_CurrentDrive.Items(0).Text = "【000】Inverter0:Disconnected"
+                    Me.ToolStripStatusLabel_CurrentDrive.Text = "【000】Inverter0:Disconnected"
                 End If
                 TreeView_DriveList.SelectedNode.Remove()
                 DriveCount -= 1
                 ' The header shows the new count, for example 3 drives left gives "Connected
                 ' Inverter【3】".
-                Form_Main.TreeView_DriveList.Nodes(0).Text = "Connected Inverter【" & DriveCount.ToString("D") & "】"
+                Me.TreeView_DriveList.Nodes(0).Text = "Connected Inverter【" & DriveCount.ToString("D") & "】"
 
                 ' When the last drive is removed, both combo boxes are emptied completely
                 ' (including the index 0 entry) and polling stops.
                 If Module_VarDeclaration.DriveCount = 0 Then
-                    Form_Main.ListView_Parameters.Items.Clear()
-                    Form_Main.ComboBox_ControlDriveAddress.Items.Clear()
-                    Form_Main.ComboBox_MonitorDrive1.Items.Clear()
-                    Form_Main.Timer_ReadStatus.Enabled = False
-                    Form_Main.ListView_RunStatus.Items.Clear()
-                    Form_Main.ListView_CurrentDrive.Items(0).Text = "【000】Inverter0:Disconnected"
-                    Form_Main.ToolStripStatusLabel_CurrentDrive.Text = "【000】Inverter0:Disconnected"
+                    Me.ListView_Parameters.Items.Clear()
+                    Me.ComboBox_ControlDriveAddress.Items.Clear()
+                    Me.ComboBox_MonitorDrive1.Items.Clear()
+                    Me.Timer_ReadStatus.Enabled = False
+                    Me.ListView_RunStatus.Items.Clear()
+                    Me.ListView_CurrentDrive.Items(0).Text = "【000】Inverter0:Disconnected"
+                    Me.ToolStripStatusLabel_CurrentDrive.Text = "【000】Inverter0:Disconnected"
                 End If
             End If
         Catch ex As Exception
@@ -275,10 +275,10 @@ Partial Public Class Form_Main
 
         Try
             Dim bResume As Boolean
-            bResume = Form_Main.Timer_ReadStatus.Enabled
-            Form_Main.Timer_ReadStatus.Enabled = False
+            bResume = Me.Timer_ReadStatus.Enabled
+            Me.Timer_ReadStatus.Enabled = False
             Dialog_Upload.ShowDialog()
-            Form_Main.Timer_ReadStatus.Enabled = bResume
+            Me.Timer_ReadStatus.Enabled = bResume
 
         Catch ex As Exception
             MessageBox.Show(Me, ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -290,11 +290,11 @@ Partial Public Class Form_Main
                 ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem_Download.Click
         Try
             Dim bResume As Boolean
-            bResume = Form_Main.Timer_ReadStatus.Enabled
-            Form_Main.Timer_ReadStatus.Enabled = False
+            bResume = Me.Timer_ReadStatus.Enabled
+            Me.Timer_ReadStatus.Enabled = False
             Dialog_Download.ListView_Parameters.Items.Clear()
             Dialog_Download.ShowDialog()
-            Form_Main.Timer_ReadStatus.Enabled = bResume
+            Me.Timer_ReadStatus.Enabled = bResume
 
         Catch ex As Exception
             MessageBox.Show(Me, ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -319,10 +319,10 @@ Partial Public Class Form_Main
             End If
             ' Stop/Start restarts the timer after the dialog even if it was off before, unlike the
             ' Enabled save-and-restore used by the upload and download handlers.
-            Form_Main.Timer_ReadStatus.Stop()
+            Me.Timer_ReadStatus.Stop()
             Dialog_MonitorSet.ShowDialog()
 
-            Form_Main.Timer_ReadStatus.Start()
+            Me.Timer_ReadStatus.Start()
 
         Catch ex As Exception
             MessageBox.Show(Me, ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -336,9 +336,9 @@ Partial Public Class Form_Main
                 ByVal sender As Object, ByVal e As EventArgs) Handles ToolStripMenuItem_Toolbar.CheckedChanged
 
         If ToolStripMenuItem_Toolbar.CheckState = CheckState.Unchecked Then
-            Form_Main.ToolStrip_Toolbar.Visible = False
+            Me.ToolStrip_Toolbar.Visible = False
         Else
-            Form_Main.ToolStrip_Toolbar.Visible = True
+            Me.ToolStrip_Toolbar.Visible = True
         End If
     End Sub
 
@@ -346,9 +346,9 @@ Partial Public Class Form_Main
                 ByVal sender As Object, ByVal e As EventArgs) Handles ToolStripMenuItem_Statusbar.CheckedChanged
 
         If ToolStripMenuItem_Statusbar.CheckState = CheckState.Unchecked Then
-            Form_Main.StatusStrip_Statusbar.Visible = False
+            Me.StatusStrip_Statusbar.Visible = False
         Else
-            Form_Main.StatusStrip_Statusbar.Visible = True
+            Me.StatusStrip_Statusbar.Visible = True
         End If
     End Sub
 
@@ -359,26 +359,26 @@ Partial Public Class Form_Main
     ''' </summary>
     Private Sub ToolStripMenuItem_ControlBar_CheckedChanged(sender As Object, e As EventArgs) Handles ToolStripMenuItem_ControlBar.CheckedChanged
         If ToolStripMenuItem_ControlBar.CheckState = CheckState.Unchecked Then
-            Form_Main.SplitContainer1.Panel2Collapsed = True
+            Me.SplitContainer1.Panel2Collapsed = True
         Else
-            Form_Main.SplitContainer1.Panel2Collapsed = False
+            Me.SplitContainer1.Panel2Collapsed = False
         End If
     End Sub
 
 
     Private Sub ToolStripMenuItem_RunStatus_CheckedChanged(sender As Object, e As EventArgs) Handles ToolStripMenuItem_RunStatus.CheckedChanged
         If ToolStripMenuItem_RunStatus.CheckState = CheckState.Unchecked Then
-            Form_Main.SplitContainer3.Panel2Collapsed = True
+            Me.SplitContainer3.Panel2Collapsed = True
         Else
-            Form_Main.SplitContainer3.Panel2Collapsed = False
+            Me.SplitContainer3.Panel2Collapsed = False
         End If
     End Sub
 
     Private Sub ToolStripMenuItem_DriveList_CheckedChanged(sender As Object, e As EventArgs) Handles ToolStripMenuItem_DriveList.CheckedChanged
         If ToolStripMenuItem_DriveList.CheckState = CheckState.Unchecked Then
-            Form_Main.SplitContainer2.Panel1Collapsed = True
+            Me.SplitContainer2.Panel1Collapsed = True
         Else
-            Form_Main.SplitContainer2.Panel1Collapsed = False
+            Me.SplitContainer2.Panel1Collapsed = False
         End If
     End Sub
 
@@ -388,9 +388,9 @@ Partial Public Class Form_Main
     ''' </summary>
     Private Sub ToolStripMenuItem_ParaList_CheckedChanged(sender As Object, e As EventArgs) Handles ToolStripMenuItem_ParaList.CheckedChanged
         If ToolStripMenuItem_ParaList.CheckState = CheckState.Unchecked Then
-            Form_Main.SplitContainer3.Panel1Collapsed = True
+            Me.SplitContainer3.Panel1Collapsed = True
         Else
-            Form_Main.SplitContainer3.Panel1Collapsed = False
+            Me.SplitContainer3.Panel1Collapsed = False
         End If
     End Sub
 
@@ -450,13 +450,13 @@ Partial Public Class Form_Main
     Private Sub ToolStripButton_Open_Click(sender As Object, e As EventArgs) Handles ToolStripButton_Open.Click
         Try
             Dim bResume As Boolean
-            bResume = Form_Main.Timer_ReadStatus.Enabled
-            Form_Main.Timer_ReadStatus.Enabled = False
+            bResume = Me.Timer_ReadStatus.Enabled
+            Me.Timer_ReadStatus.Enabled = False
             ' This only retitles and shows the dialog; the file is chosen inside it.
             Dialog_Download.ListView_Parameters.Items.Clear()
             Dialog_Download.Text = "Open Parameter File"
             Call Dialog_Download.ShowDialog()
-            Form_Main.Timer_ReadStatus.Enabled = bResume
+            Me.Timer_ReadStatus.Enabled = bResume
 
         Catch ex As Exception
             MessageBox.Show(Me, ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -468,10 +468,10 @@ Partial Public Class Form_Main
     Private Sub ToolStripButton_Upload_Click(sender As Object, e As EventArgs) Handles ToolStripButton_Upload.Click
         Try
             Dim bResume As Boolean
-            bResume = Form_Main.Timer_ReadStatus.Enabled
-            Form_Main.Timer_ReadStatus.Enabled = False
+            bResume = Me.Timer_ReadStatus.Enabled
+            Me.Timer_ReadStatus.Enabled = False
             Call Dialog_Upload.ShowDialog()
-            Form_Main.Timer_ReadStatus.Enabled = bResume
+            Me.Timer_ReadStatus.Enabled = bResume
 
         Catch ex As Exception
             MessageBox.Show(Me, ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -482,11 +482,11 @@ Partial Public Class Form_Main
     Private Sub ToolStripButton_Download_Click(sender As Object, e As EventArgs) Handles ToolStripButton_Download.Click
         Try
             Dim bResume As Boolean
-            bResume = Form_Main.Timer_ReadStatus.Enabled
-            Form_Main.Timer_ReadStatus.Enabled = False
+            bResume = Me.Timer_ReadStatus.Enabled
+            Me.Timer_ReadStatus.Enabled = False
             Dialog_Download.ListView_Parameters.Items.Clear()
             Dialog_Download.ShowDialog()
-            Form_Main.Timer_ReadStatus.Enabled = bResume
+            Me.Timer_ReadStatus.Enabled = bResume
 
         Catch ex As Exception
             MessageBox.Show(Me, ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)

@@ -147,7 +147,7 @@ Partial Public Class Form_Main
                                 KE300GroupName(11) = "PB - Reserved group"
                                 KE300GroupName(12) = "PC - Special parameters group for solar pump inverter"
                                 KE300GroupName(13) = "PD - Reserved group"
-                            Case 40933
+                            Case 40993
                                 ParanameInMsg = "SPIN"
                                 'Modify the "P2", "P8", "PA", "PB", "PC", "PD" Group's name
                                 KE300GroupName(2) = "P2 - Reserved group"
