@@ -81,7 +81,7 @@ Module Module_Comms
     ''' </summary>
     Public Function ReadDriveFunc(ByVal address As Short, ByVal funcGroup As Integer, ByVal index As Integer) As Integer
         nCommPriority = nCommPriority_ReadDriveFunc
-        Return Exchange(address, 3, funcGroup * 256 + index, 0)
+        Return Exchange(address, 3, funcGroup * 256 + index, 1)
     End Function
 
     ''' <summary>

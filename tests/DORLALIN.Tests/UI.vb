@@ -1,0 +1,124 @@
+Imports System.Threading
+
+' Runs every test on one thread with a message loop, as the program runs, and answers the
+' modal dialogs and message boxes that the program's code opens.
+Friend Module UI
+
+    Private ReadOnly Ready As New ManualResetEvent(False)
+    Private Invoker As Control
+    Private ReadOnly Steps As New Queue(Of Func(Of Form, Boolean))
+    Private WithEvents Ticker As Windows.Forms.Timer
+    ' Captions of the message boxes answered, in order
+    Public ReadOnly Captions As New List(Of String)
+
+    Sub Run(ByVal body As Action)
+        SyncLock Ready
+            If Invoker Is Nothing Then
+                Dim t As New Thread(AddressOf Loop_)
+                t.IsBackground = True
+                t.SetApartmentState(ApartmentState.STA)
+                t.Start()
+                Ready.WaitOne()
+            End If
+        End SyncLock
+        Dim failure As Exception = Nothing
+        Invoker.Invoke(New Action(Sub()
+                                      Steps.Clear()
+                                      Captions.Clear()
+                                      Try
+                                          body()
+                                          Assert.True(Steps.Count = 0, "a dialog the test expected did not open")
+                                      Catch ex As Exception
+                                          failure = ex
+                                      End Try
+                                  End Sub))
+        If failure IsNot Nothing Then Throw New Exception(failure.Message, failure)
+    End Sub
+
+    Private Sub Loop_()
+        Invoker = New Control()
+        Invoker.CreateControl()
+        Ticker = New Windows.Forms.Timer With {.Interval = 50, .Enabled = True}
+        Ready.Set()
+        Application.Run()
+    End Sub
+
+    Private Sub Ticker_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles Ticker.Tick
+        If Steps.Count = 0 Then Exit Sub
+        For Each f As Form In Application.OpenForms.Cast(Of Form)().Reverse().ToList()
+            If f.Visible AndAlso Steps.Peek()(f) Then
+                Steps.Dequeue()
+                Exit For
+            End If
+        Next
+    End Sub
+
+    ' The next modal windows, answered in this order
+    Sub Answer(ParamArray answers() As Func(Of Form, Boolean))
+        For Each a In answers
+            Steps.Enqueue(a)
+        Next
+    End Sub
+
+    ' A message box, answered with the button of this text
+    Function Click(ByVal text As String) As Func(Of Form, Boolean)
+        Return Function(f)
+                   If Not f.GetType().FullName.Contains("MessageBox") Then Return False
+                   Dim b = Buttons(f).FirstOrDefault(Function(x) x.Text.Replace("&", "") = text)
+                   If b Is Nothing Then Return False
+                   Captions.Add(f.Text)
+                   b.PerformClick()
+                   Return True
+               End Function
+    End Function
+
+    ' A form of type T, handed to the action
+    Function [On](Of T As Form)(ByVal action As Action(Of T)) As Func(Of Form, Boolean)
+        Return Function(f)
+                   If Not TypeOf f Is T Then Return False
+                   action(CType(f, T))
+                   Return True
+               End Function
+    End Function
+
+    Private Function Buttons(ByVal c As Control) As IEnumerable(Of Button)
+        Return c.Controls.OfType(Of Button)().Concat(c.Controls.Cast(Of Control)().SelectMany(Function(x) Buttons(x)))
+    End Function
+
+    ' Keeps the windows working while a test waits
+    Sub Wait(ByVal ms As Integer)
+        Dim until As Date = Now.AddMilliseconds(ms)
+        Do While Now < until
+            Application.DoEvents()
+            Thread.Sleep(5)
+        Loop
+    End Sub
+
+    ' The main window as the program shows it
+    Function Main() As Form_Main
+        Dim f As Form_Main = Global.DORLALIN.My.MyProject.Forms.Form_Main
+        sWorkPath = IO.Path.GetDirectoryName(GetType(UI).Assembly.Location) & "/"
+        If Not f.Visible Then f.Show()
+        Return f
+    End Function
+
+End Module
+
+' Every test class belongs to this one collection, so that the tests run one at a time; after
+' the last one the windows are closed and the message loop ends.
+<CollectionDefinition("UI")>
+Public Class UICollection
+    Implements ICollectionFixture(Of UIShutdown)
+End Class
+
+Public Class UIShutdown
+    Implements IDisposable
+    Public Sub Dispose() Implements IDisposable.Dispose
+        UI.Run(Sub()
+                   For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
+                       f.Dispose()
+                   Next
+                   Application.ExitThread()
+               End Sub)
+    End Sub
+End Class
