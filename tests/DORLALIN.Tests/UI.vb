@@ -6,7 +6,8 @@ Friend Module UI
 
     Private ReadOnly Ready As New ManualResetEvent(False)
     Private Invoker As Control
-    Private ReadOnly Steps As New Queue(Of Func(Of Form, Boolean))
+    ' Each answer is a test of the window and the action taken on it
+    Private ReadOnly Steps As New Queue(Of KeyValuePair(Of Func(Of Form, Boolean), Action(Of Form)))
     Private WithEvents Ticker As Windows.Forms.Timer
     ' Captions of the message boxes answered, in order
     Public ReadOnly Captions As New List(Of String)
@@ -46,40 +47,47 @@ Friend Module UI
     Private Sub Ticker_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles Ticker.Tick
         If Steps.Count = 0 Then Exit Sub
         For Each f As Form In Application.OpenForms.Cast(Of Form)().Reverse().ToList()
-            If f.Visible AndAlso Steps.Peek()(f) Then
-                Steps.Dequeue()
+            If f.Visible AndAlso Steps.Peek().Key(f) Then
+                ' Taken off before it acts: the action may open the next modal window
+                Steps.Dequeue().Value.Invoke(f)
                 Exit For
             End If
         Next
     End Sub
 
     ' The next modal windows, answered in this order
-    Sub Answer(ParamArray answers() As Func(Of Form, Boolean))
+    Sub Answer(ParamArray answers() As KeyValuePair(Of Func(Of Form, Boolean), Action(Of Form)))
         For Each a In answers
             Steps.Enqueue(a)
         Next
     End Sub
 
     ' A message box, answered with the button of this text
-    Function Click(ByVal text As String) As Func(Of Form, Boolean)
-        Return Function(f)
-                   If Not f.GetType().FullName.Contains("MessageBox") Then Return False
-                   Dim b = Buttons(f).FirstOrDefault(Function(x) x.Text.Replace("&", "") = text)
-                   If b Is Nothing Then Return False
-                   Captions.Add(f.Text)
-                   b.PerformClick()
-                   Return True
-               End Function
+    Function Click(ByVal text As String) As KeyValuePair(Of Func(Of Form, Boolean), Action(Of Form))
+        Dim button = Function(f As Form) Buttons(f).FirstOrDefault(Function(x) x.Text.Replace("&", "") = text)
+        Return New KeyValuePair(Of Func(Of Form, Boolean), Action(Of Form))(
+            Function(f) f.GetType().FullName.Contains("MessageBox") AndAlso button(f) IsNot Nothing,
+            Sub(f)
+                Captions.Add(f.Text)
+                button(f).PerformClick()
+            End Sub)
     End Function
 
     ' A form of type T, handed to the action
-    Function [On](Of T As Form)(ByVal action As Action(Of T)) As Func(Of Form, Boolean)
-        Return Function(f)
-                   If Not TypeOf f Is T Then Return False
-                   action(CType(f, T))
-                   Return True
-               End Function
+    Function [On](Of T As Form)(ByVal action As Action(Of T)) As KeyValuePair(Of Func(Of Form, Boolean), Action(Of Form))
+        Return New KeyValuePair(Of Func(Of Form, Boolean), Action(Of Form))(Function(f) TypeOf f Is T, Sub(f) action(CType(f, T)))
     End Function
+
+    ' Calls a handler of the program that no control of the test can reach
+    Sub Handler(ByVal target As Object, ByVal name As String, ParamArray args() As Object)
+        target.GetType().GetMethod(name, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public).Invoke(target, args)
+    End Sub
+
+    ' A file chosen in a file dialog: its FileOk event, as the dialog raises it
+    Sub FileOk(ByVal dialog As FileDialog, ByVal name As String)
+        dialog.FileName = name
+        Handler(dialog, "OnFileOk", New ComponentModel.CancelEventArgs())
+    End Sub
 
     Private Function Buttons(ByVal c As Control) As IEnumerable(Of Button)
         Return c.Controls.OfType(Of Button)().Concat(c.Controls.Cast(Of Control)().SelectMany(Function(x) Buttons(x)))
