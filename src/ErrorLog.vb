@@ -7,11 +7,11 @@ Public Class ErrorLog
             ' Serializes writers so that entries from several threads neither interleave nor
             ' collide on the same file.
             SyncLock locker
-                Dim dirp As String = startuppath + "\\ErrorLog"
+                Dim dirp As String = startuppath + "ErrorLog"
                 If Not System.IO.Directory.Exists(dirp) Then
                     System.IO.Directory.CreateDirectory(dirp)
                 End If
-                dirp = dirp + "\\ErrLog_" + DateTime.Now.ToString("yyyyMMdd") + ".log"
+                dirp = dirp + "/ErrLog_" + DateTime.Now.ToString("yyyyMMdd") + ".log"
                 Using sw = New System.IO.StreamWriter(dirp, True, System.Text.Encoding.Unicode)
                     sw.WriteLine("*****************************************【" + Date.Now.ToLongTimeString() + "】*****************************************")
                     ' A Nothing exception still writes the timestamp line and a blank line.
@@ -31,7 +31,7 @@ Public Class ErrorLog
 
     Private Shared Function AssemblyPath() As String
         Dim str As String = System.Reflection.Assembly.GetExecutingAssembly().CodeBase
-        str = str.Substring(8, str.Length - 8)
+        str = New Uri(str).LocalPath.Replace("\", "/")
         Dim s() As String = Split(str, "/")
         AssemblyPath = ""
         ' Rejoins every segment except the last, which drops the file name and keeps a trailing

@@ -237,7 +237,7 @@ Partial Public Class Form_Main
 
 #Region "Sub refresh status items"
 
-    Private Sub ComboBox_MonitorDrive1_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBox_MonitorDrive1.TextChanged
+    Private Sub ComboBox_MonitorDrive1_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBox_MonitorDrive1.TextChanged, ComboBox_MonitorDrive1.SelectedIndexChanged
         Dim iAdd, i As Short
         Dim lvItem As ListViewItem
         Try

@@ -29,6 +29,7 @@ Friend Module UI
                                       Try
                                           body()
                                           Assert.True(Steps.Count = 0, "a dialog the test expected did not open")
+                                          Assert.DoesNotContain("Error", Captions)
                                       Catch ex As Exception
                                           failure = ex
                                       End Try
@@ -45,11 +46,18 @@ Friend Module UI
     End Sub
 
     Private Sub Ticker_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles Ticker.Tick
-        If Steps.Count = 0 Then Exit Sub
         For Each f As Form In Application.OpenForms.Cast(Of Form)().Reverse().ToList()
-            If f.Visible AndAlso Steps.Peek().Key(f) Then
-                ' Taken off before it acts: the action may open the next modal window
-                Steps.Dequeue().Value.Invoke(f)
+            ' A failure that no test expects is answered too, and fails the test
+            If f.Visible AndAlso f.Text = "Error" AndAlso (Steps.Count = 0 OrElse Not Steps.Peek().Key(f)) Then
+                Steps.Enqueue(Click("OK"))
+                For i = 1 To Steps.Count - 1
+                    Steps.Enqueue(Steps.Dequeue())
+                Next
+            End If
+            If Steps.Count > 0 AndAlso f.Visible AndAlso Steps.Peek().Key(f) Then
+                ' Posted, not called: the action may open the next modal window, which this
+                ' timer answers in turn once its tick has returned
+                Invoker.BeginInvoke(Steps.Dequeue().Value, f)
                 Exit For
             End If
         Next
