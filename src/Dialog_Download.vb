@@ -300,7 +300,8 @@ Public Class Dialog_Download
                     ListView_Parameters.BeginUpdate()
                     ' Rows with a White background, whose value equals the default, are removed.
                     ' Edits made while filtered recolour rows in place.
-                    For Each Item In ListView_Parameters.Items
+                    ' Over a copy, so that removing a row does not skip the one after it
+                    For Each Item In New ArrayList(ListView_Parameters.Items)
                         Select Case Item.BackColor
                             Case Color.White
                                 Item.Remove()

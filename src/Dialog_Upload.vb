@@ -69,7 +69,7 @@ Public Class Dialog_Upload
 
 
     '改变列表控件显示的参数组
-    Private Sub ComboBox_DriveList_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ComboBox_DriveList.TextChanged
+    Private Sub ComboBox_DriveList_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ComboBox_DriveList.TextChanged, ComboBox_DriveList.SelectedIndexChanged
         Try
             ParaCount = 0
             ' Characters 2 to 4 of the entry text give the drive address, e.g. "A012x" gives "012"
@@ -291,7 +291,8 @@ Public Class Dialog_Upload
                     '删除ListView中背景为White的Item
                     Me.ListView_Parameters.BeginUpdate()
 
-                    For Each objItem As ListViewItem In Me.ListView_Parameters.Items
+                    ' Over a copy, so that removing a row does not skip the one after it
+                    For Each objItem As ListViewItem In New ArrayList(Me.ListView_Parameters.Items)
                         Select Case objItem.BackColor 'Select case by item's BackColor
 
                             ' Only items whose BackColor equals White are removed; items marked

@@ -417,7 +417,7 @@ Partial Public Class Form_Main
                 ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem_UserGuide.Click
         Try
             Dim filespec As String = sWorkPath & "LANRALOR User's Manual.pdf"
-            Call Process.Start(filespec)
+            Call OpenDocument(filespec)
 
         Catch ex As Exception
             MessageBox.Show(Me, ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -431,7 +431,7 @@ Partial Public Class Form_Main
         Try
             ' Process.Start passes the string to the shell, which opens it with the default
             ' handler. A failure goes to the Catch.
-            Call Process.Start("www.ixmeria.com")
+            Call OpenDocument("www.ixmeria.com")
         Catch ex As Exception
             MessageBox.Show(Me, ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
             ErrorLog.WriteLog(ex)
@@ -443,6 +443,16 @@ Partial Public Class Form_Main
 
         AboutBox.ShowDialog()
 
+    End Sub
+
+    ' Hands a document or a web address to the desktop's opener: the shell on Windows, xdg-open
+    ' elsewhere, where Mono's shell execute does not reach it.
+    Private Sub OpenDocument(ByVal target As String)
+        If Environment.OSVersion.Platform = PlatformID.Unix Then
+            Process.Start("xdg-open", Chr(34) & target & Chr(34))
+        Else
+            Process.Start(target)
+        End If
     End Sub
 #End Region
 

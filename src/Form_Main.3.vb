@@ -407,7 +407,7 @@ nextinv:
             ' Process.Start opens the file with its associated viewer, and any failure is reported
             ' by the catch below.
             Dim UserGuideAfterProcess As String = sWorkPath & "MIC V6.0 User Guide.pdf"
-            System.Diagnostics.Process.Start(UserGuideAfterProcess)
+            OpenDocument(UserGuideAfterProcess)
 
         Catch ex As Exception
             MessageBox.Show(Me, ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)

@@ -203,7 +203,8 @@ Partial Public Class Form_Main
 
                     ListView_Parameters.BeginUpdate()
                     Dim myListViewItem As ListViewItem
-                    For Each myListViewItem In ListView_Parameters.Items
+                    ' Over a copy, so that removing a row does not skip the one after it
+                    For Each myListViewItem In New ArrayList(ListView_Parameters.Items)
                         ' White marks a value equal to its default. Only rows of any other colour
                         ' stay visible.
                         Select Case myListViewItem.BackColor
@@ -583,7 +584,7 @@ Partial Public Class Form_Main
 
         Try
             If e.Button = Windows.Forms.MouseButtons.Left Then
-                Process.Start("www.drivevendor.example")
+                OpenDocument("www.drivevendor.example")
             End If
         Catch ex As Exception
             MessageBox.Show(Me, ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)

@@ -1,6 +1,7 @@
 ' STAND-IN: not the inverters' firmware. It plays one or more drives on one serial line, so that
 ' the program's online jobs can run where no inverter and no serial port exist. It answers Modbus
 ' RTU functions 03 and 06 from the defaults of the program's .par files and its own small state.
+' A write to &H8000 trips a drive with that fault code.
 '
 ' Usage: InverterStub <line> <address>:<model code>:<rated kW>:<fault code>:<par file> [...]
 Imports Microsoft.VisualBasic.FileIO
@@ -95,6 +96,8 @@ Module Program
             d.Values(register) = value
         ElseIf register = &H1000 Then
             d.SetValue = value
+        ElseIf register = &H8000 Then
+            d.Fault = value     'a trip, for a test that needs a faulted drive
         ElseIf register = &H2000 Then
             Select Case value
                 Case 1, 3 : d.RunState = 1

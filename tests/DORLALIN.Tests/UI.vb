@@ -11,6 +11,10 @@ Friend Module UI
     Private WithEvents Ticker As Windows.Forms.Timer
     ' Captions of the message boxes answered, in order
     Public ReadOnly Captions As New List(Of String)
+    ' The first failure inside an answer to a window
+    Private AnswerFailure As Exception
+    ' The window that the next answer fits, and since when it has been active
+    Private Waiting As Form, WaitingSince As Date
 
     Sub Run(ByVal body As Action)
         SyncLock Ready
@@ -26,12 +30,14 @@ Friend Module UI
         Invoker.Invoke(New Action(Sub()
                                       Steps.Clear()
                                       Captions.Clear()
+                                      AnswerFailure = Nothing
                                       Try
                                           body()
+                                          If AnswerFailure IsNot Nothing Then Throw AnswerFailure
                                           Assert.True(Steps.Count = 0, "a dialog the test expected did not open")
                                           Assert.DoesNotContain("Error", Captions)
                                       Catch ex As Exception
-                                          failure = ex
+                                          failure = If(AnswerFailure, ex)
                                       End Try
                                   End Sub))
         If failure IsNot Nothing Then Throw New Exception(failure.Message, failure)
@@ -54,10 +60,28 @@ Friend Module UI
                     Steps.Enqueue(Steps.Dequeue())
                 Next
             End If
+            ' A window is answered once it has been shown for a while: the program sets some
+            ' up when they are activated
             If Steps.Count > 0 AndAlso f.Visible AndAlso Steps.Peek().Key(f) Then
+                If Waiting IsNot f Then
+                    Waiting = f
+                    WaitingSince = Now
+                End If
+                If Now < WaitingSince.AddMilliseconds(200) Then Exit For
+                Waiting = Nothing
                 ' Posted, not called: the action may open the next modal window, which this
-                ' timer answers in turn once its tick has returned
-                Invoker.BeginInvoke(Steps.Dequeue().Value, f)
+                ' timer answers in turn once its tick has returned. A failed action closes its
+                ' window, so that the program's code goes on and the test fails.
+                Dim act = Steps.Dequeue().Value
+                Invoker.BeginInvoke(New Action(Sub()
+                                                   Try
+                                                       act(f)
+                                                   Catch ex As Exception
+                                                       If AnswerFailure Is Nothing Then AnswerFailure = ex
+                                                       f.DialogResult = DialogResult.Cancel
+                                                       f.Close()
+                                                   End Try
+                                               End Sub))
                 Exit For
             End If
         Next
