@@ -293,8 +293,10 @@ nextinv:
                     ' refreshed.
                     ListView_Parameters.BeginUpdate()
 
+                    ' Forced: a search before this one may have left the same group shown, or the
+                    ' list emptied by a removal.
                     ShowFuncCodeList(CType(TreeView_DriveList.Nodes(0).FirstNode.Tag, DriveType), _
-                                     CType(TreeView_DriveList.Nodes(0).FirstNode.FirstNode.Tag, Short), False)
+                                     CType(TreeView_DriveList.Nodes(0).FirstNode.FirstNode.Tag, Short), True)
 
                     RefreshValues(True)
 

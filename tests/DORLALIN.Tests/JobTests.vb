@@ -40,6 +40,22 @@ Public Class JobTests
             Return {""}
         End Function
 
+        ' Help > About, as the program shows it: its version and title
+        Public Function About() As String
+            Dim main = Application.OpenForms.OfType(Of Form_Main)().First()
+            main.BeginInvoke(New Action(AddressOf main.ToolStripMenuItem_About.PerformClick))
+            Dim box As AboutBox = Nothing
+            For i = 1 To 100
+                Threading.Thread.Sleep(100)
+                box = Application.OpenForms.OfType(Of AboutBox)().FirstOrDefault()
+                If box IsNot Nothing AndAlso box.Visible Then Exit For
+            Next
+            Threading.Thread.Sleep(200)
+            Dim shown = box.LabelVersion.Text & "|" & box.Text
+            box.Invoke(New Action(AddressOf box.OKButton.PerformClick))
+            Return shown
+        End Function
+
         Public Sub CloseMain()
             Dim main = Application.OpenForms.OfType(Of Form_Main)().First()
             main.Invoke(New Action(AddressOf main.Close))
@@ -58,13 +74,16 @@ Public Class JobTests
         Dim until = Now.AddSeconds(20)
         Do While Now < until AndAlso (seen.Count = 0 OrElse seen.Last()(0) <> "main")
             Dim look = probe.Look()
-            If look(0) <> "" AndAlso (seen.Count = 0 OrElse seen.Last()(0) <> look(0)) Then seen.Add(look)
+            ' The last look at each window, once its Load has run
+            If look(0) <> "" AndAlso seen.Count > 0 AndAlso seen.Last()(0) = look(0) Then seen.RemoveAt(seen.Count - 1)
+            If look(0) <> "" Then seen.Add(look)
             Threading.Thread.Sleep(100)
         Loop
         Assert.Equal({"splash", "DORLALIN V6.0" & vbCrLf & "Inverter Monitor & Control System", "Version 6.00", "Copyright © 2026 DORLALIN"}, seen(0))
         ' The splash's timer opened the main window and closed itself
         Threading.Thread.Sleep(300)
         Assert.Equal({"main", "P0 - Basic function group", "【Offline】", "True"}, probe.Look())
+        Assert.Equal("Version 6.0|About DORLALIN V6.0", probe.About())
         ' The program ends when its last window closes
         probe.CloseMain()
         Assert.True(app.Join(10000))
@@ -350,7 +369,7 @@ Public Class JobTests
     End Sub
 
     <Fact>
-    Public Sub HelpOpensTheManualsAndTheAboutBox()
+    Public Sub HelpOpensTheManualsFromTheProgramFolder()
         ' A recording opener stands in for the desktop's xdg-open
         Dim folder = Path.Combine(Path.GetTempPath(), "opener")
         Dim record = Path.Combine(folder, "opened")
@@ -365,11 +384,6 @@ Public Class JobTests
                        Dim main = UI.Main()
                        main.ToolStripMenuItem_UserGuide.PerformClick()
                        main.ToolStripButton_Help.PerformClick()
-                       UI.Answer(UI.On(Of AboutBox)(Sub(a)
-                                                       Assert.Equal("Version 6.0", a.LabelVersion.Text)
-                                                       a.OKButton.PerformClick()
-                                                   End Sub))
-                       main.ToolStripMenuItem_About.PerformClick()
                        UI.Wait(500)
                    End Sub)
         Finally
