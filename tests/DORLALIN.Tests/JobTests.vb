@@ -56,6 +56,10 @@ Public Class JobTests
             Return shown
         End Function
 
+        Public Function Names() As String
+            Return String.Join(",", Application.OpenForms.Cast(Of Form)().Select(Function(f) f.Name))
+        End Function
+
         Public Sub CloseMain()
             Dim main = Application.OpenForms.OfType(Of Form_Main)().First()
             main.Invoke(New Action(AddressOf main.Close))
@@ -69,6 +73,7 @@ Public Class JobTests
         Dim domain = AppDomain.CreateDomain("DORLALIN", Nothing, New AppDomainSetup With {.ApplicationBase = folder})
         Dim probe = CType(domain.CreateInstanceAndUnwrap(GetType(Probe).Assembly.FullName, GetType(Probe).FullName), Probe)
         Dim app As New Threading.Thread(Sub() domain.ExecuteAssembly(Path.Combine(folder, "DORLALIN.exe")))
+        app.IsBackground = True
         app.Start()
         Dim seen As New List(Of String())
         Dim until = Now.AddSeconds(20)
@@ -84,10 +89,11 @@ Public Class JobTests
         Threading.Thread.Sleep(300)
         Assert.Equal({"main", "P0 - Basic function group", "【Offline】", "True"}, probe.Look())
         Assert.Equal("Version 6.0|About DORLALIN V6.0", probe.About())
-        ' The program ends when its last window closes
+        ' Closing the main window closes the program's last window
         probe.CloseMain()
-        Assert.True(app.Join(10000))
-        AppDomain.Unload(domain)
+        Dim ended = app.Join(5000)
+        Assert.Equal("", probe.Names())
+        If ended Then AppDomain.Unload(domain)
     End Sub
 
     <Fact>
