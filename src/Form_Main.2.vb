@@ -429,8 +429,8 @@ Partial Public Class Form_Main
                 ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem_Web.Click
 
         Try
-            ' Process.Start passes the string to the shell, which opens it with the default
-            ' handler. A failure goes to the Catch.
+            ' OpenDocument passes the string to the desktop's opener, which opens it with the
+            ' default handler. A failure goes to the Catch.
             Call OpenDocument("www.ixmeria.com")
         Catch ex As Exception
             MessageBox.Show(Me, ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)

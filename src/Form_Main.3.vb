@@ -406,7 +406,7 @@ nextinv:
     Private Sub ToolStripButton_Help_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton_Help.Click
         Try
             ' sWorkPath is joined directly to the file name, so it must end with a path separator.
-            ' Process.Start opens the file with its associated viewer, and any failure is reported
+            ' OpenDocument opens the file with its associated viewer, and any failure is reported
             ' by the catch below.
             Dim UserGuideAfterProcess As String = sWorkPath & "MIC V6.0 User Guide.pdf"
             OpenDocument(UserGuideAfterProcess)
