@@ -36,6 +36,7 @@ Partial Class AboutBox
         Me.LabelProductName.Size = New System.Drawing.Size(360, 17)
         Me.LabelProductName.TabIndex = 0
         Me.LabelProductName.Text = "Product Name"
+        Me.LabelProductName.UseMnemonic = False
         '
         'LabelVersion
         '

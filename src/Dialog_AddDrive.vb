@@ -16,6 +16,10 @@ Public Class Dialog_AddDrive
 
     Private Sub OK_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OK_Button.Click
         Try
+            ' Mono takes a typed number into Value only when the box is left, so the number shown
+            ' is used, kept within the box's range
+            NumericUpDown_From.Value = Math.Min(Math.Max(CDec(Val(NumericUpDown_From.Text)), NumericUpDown_From.Minimum), NumericUpDown_From.Maximum)
+            NumericUpDown_To.Value = Math.Min(Math.Max(CDec(Val(NumericUpDown_To.Text)), NumericUpDown_To.Minimum), NumericUpDown_To.Maximum)
             If NumericUpDown_From.Value > NumericUpDown_To.Value Then
                 MessageBox.Show("The start address must not be above the end address.", "Address Range", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                 NumericUpDown_From.Focus()

@@ -121,7 +121,7 @@ Partial Class Dialog_CommsSetting
         'ComboBox_Parity
         '
         Me.ComboBox_Parity.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
-        Me.ComboBox_Parity.Items.AddRange(New Object() {"None", "Odd", "Even", "Mark", "Space"})
+        Me.ComboBox_Parity.Items.AddRange(New Object() {"None", "Odd", "Even"})
         Me.ComboBox_Parity.Location = New System.Drawing.Point(110, 72)
         Me.ComboBox_Parity.Name = "ComboBox_Parity"
         Me.ComboBox_Parity.Size = New System.Drawing.Size(134, 20)
@@ -130,7 +130,7 @@ Partial Class Dialog_CommsSetting
         'ComboBox_StopBits
         '
         Me.ComboBox_StopBits.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
-        Me.ComboBox_StopBits.Items.AddRange(New Object() {"1", "1.5", "2"})
+        Me.ComboBox_StopBits.Items.AddRange(New Object() {"1", "2"})
         Me.ComboBox_StopBits.Location = New System.Drawing.Point(110, 102)
         Me.ComboBox_StopBits.Name = "ComboBox_StopBits"
         Me.ComboBox_StopBits.Size = New System.Drawing.Size(134, 20)

@@ -7,7 +7,7 @@ Imports System.IO.Ports
 Public Class Dialog_CommsSetting
 
     'Stop bits in the order of ComboBox_StopBits' items
-    Private ReadOnly StopBitsList() As StopBits = {StopBits.One, StopBits.OnePointFive, StopBits.Two}
+    Private ReadOnly StopBitsList() As StopBits = {StopBits.One, StopBits.Two}
 
     Private Sub Dialog_CommsSetting_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Try

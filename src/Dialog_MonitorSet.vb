@@ -38,6 +38,8 @@ Public Class Dialog_MonitorSet
                 lvItem.Name = "Status" & i
                 Form_Main.ListView_RunStatus.Items.Add(lvItem)
             Next
+            ' The number shown, as in Dialog_AddDrive: Mono may not have taken it into Value yet
+            NumericUpDown_Speed.Value = Math.Min(Math.Max(CDec(Val(NumericUpDown_Speed.Text)), NumericUpDown_Speed.Minimum), NumericUpDown_Speed.Maximum)
             StatusFlashSpeed = CShort(NumericUpDown_Speed.Value)
             StatusItemsSelectedChanged = True
             StatusFlashEnabled = True

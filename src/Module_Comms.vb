@@ -51,9 +51,10 @@ Module Module_Comms
         'request; an exception answers address, function + &H80, code and the CRC.
         Dim expected As Integer = If(func = 3, 7, 8)
         Dim reply(7) As Byte, got As Integer = 0
+        'The windows keep working during the delay, so the time allowed for the reply starts after it
+        Delayms(nCommReadDelay)
         Dim watch As Stopwatch = Stopwatch.StartNew()
-        Threading.Thread.Sleep(nCommReadDelay)
-        Do While got < expected And watch.ElapsedMilliseconds < nCommReadDelay + nCommTimeOut
+        Do While got < expected And watch.ElapsedMilliseconds < nCommTimeOut
             If port.BytesToRead > 0 Then
                 got += port.Read(reply, got, Math.Min(port.BytesToRead, expected - got))
                 If got >= 2 AndAlso reply(1) = (func Or &H80) Then expected = 5

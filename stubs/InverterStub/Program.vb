@@ -60,7 +60,9 @@ Module Program
     Function Status(ByVal d As Drive, ByVal register As Integer) As Integer
         Dim running As Boolean = d.RunState <> 3
         Dim maxFreq As Integer = d.Values(&HF00A)
-        Dim setFreq As Integer = CInt(Math.Abs(CShort(d.SetValue And &HFFFF)) * CLng(maxFreq) \ 10000)
+        'The set-point is a signed 16-bit value; the frequencies follow its magnitude
+        Dim setPoint As Integer = If(d.SetValue > &H7FFF, d.SetValue - &H10000, d.SetValue)
+        Dim setFreq As Integer = CInt(Math.Abs(setPoint) * CLng(maxFreq) \ 10000)
         Dim runFreq As Integer = If(running, setFreq, 0)
         Select Case register
             Case &H1001 : Return runFreq
