@@ -111,8 +111,8 @@ Partial Public Class Form_Main
             Me.Timer_ReadStatus.Enabled = False
             Dialog_Download.ListView_Parameters.Items.Clear()
             ' Unlike the toolbar Open button, this runs the download dialog's file-open handler
-            ' first, so the file is picked before the dialog is shown.
-            Call Dialog_Download.Button_OpenFile_Click(Dialog_Download.Button_OpenFile, New EventArgs)
+            ' as the dialog opens, once its Load has emptied the list, so the file is picked first.
+            Me.BeginInvoke(New EventHandler(AddressOf Dialog_Download.Button_OpenFile_Click), Dialog_Download.Button_OpenFile, New EventArgs)
             Dialog_Download.Text = "Open Parameter File"
             Dialog_Download.ShowDialog()
             Me.Timer_ReadStatus.Enabled = bResume
@@ -152,7 +152,7 @@ Partial Public Class Form_Main
 
                     Me.ToolStripButton_Offline.Visible = False
                     IsOffline = False
-                    Call SetOnline(True)
+                    If SetOnline(True) = False Then SetOnline(False)
                 Else
                     Me.ToolStripMenuItem_Online.Checked = False
                     Me.ToolStripMenuItem_Offline.Checked = True
@@ -194,7 +194,7 @@ Partial Public Class Form_Main
 
         If Dialog_CommsSetting.ShowDialog() = Windows.Forms.DialogResult.OK Then
             If IsOffline = False Then
-                Call SetOnline(True)
+                If SetOnline(True) = False Then SetOnline(False)
             End If
         End If
     End Sub
@@ -384,13 +384,17 @@ Partial Public Class Form_Main
 
     ''' <summary>
     ''' SplitContainer3 holds both the parameter list and run status. A SplitContainer cannot keep
-    ''' both panels collapsed, so collapsing one re-expands the other.
+    ''' both panels collapsed, so collapsing one re-expands the other. The list's width is kept
+    ''' while it is hidden: Mono's SplitContainer does not keep its splitter then.
     ''' </summary>
+    Dim ParaListWidth As Integer
     Private Sub ToolStripMenuItem_ParaList_CheckedChanged(sender As Object, e As EventArgs) Handles ToolStripMenuItem_ParaList.CheckedChanged
         If ToolStripMenuItem_ParaList.CheckState = CheckState.Unchecked Then
+            ParaListWidth = Me.SplitContainer3.SplitterDistance
             Me.SplitContainer3.Panel1Collapsed = True
         Else
             Me.SplitContainer3.Panel1Collapsed = False
+            If ParaListWidth > 0 Then Me.SplitContainer3.SplitterDistance = ParaListWidth
         End If
     End Sub
 
@@ -429,8 +433,8 @@ Partial Public Class Form_Main
                 ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem_Web.Click
 
         Try
-            ' OpenDocument passes the string to the desktop's opener, which opens it with the
-            ' default handler. A failure goes to the Catch.
+            ' OpenDocument passes the address to the desktop's opener, which opens it with the
+            ' default handler. Only an opener that cannot be started reaches the Catch.
             Call OpenDocument("www.ixmeria.com")
         Catch ex As Exception
             MessageBox.Show(Me, ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -446,10 +450,12 @@ Partial Public Class Form_Main
     End Sub
 
     ' Hands a document or a web address to the desktop's opener: the shell on Windows, xdg-open
-    ' elsewhere, where Mono's shell execute does not reach it.
+    ' elsewhere, where Mono's shell execute does not reach it. xdg-open takes a path with "/"
+    ' separators and an address with its scheme.
     Private Sub OpenDocument(ByVal target As String)
         If Environment.OSVersion.Platform = PlatformID.Unix Then
-            Process.Start("xdg-open", Chr(34) & target & Chr(34))
+            If target.StartsWith("www.") Then target = "http://" & target
+            Process.Start("xdg-open", Chr(34) & target.Replace("\", "/") & Chr(34))
         Else
             Process.Start(target)
         End If
@@ -512,7 +518,7 @@ Partial Public Class Form_Main
 
             If Dialog_CommsSetting.ShowDialog() = Windows.Forms.DialogResult.OK Then
                 If IsOffline = False Then
-                    Call SetOnline(True)
+                    If SetOnline(True) = False Then SetOnline(False)
                 End If
             End If
         Catch ex As Exception

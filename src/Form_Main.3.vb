@@ -406,8 +406,8 @@ nextinv:
     Private Sub ToolStripButton_Help_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton_Help.Click
         Try
             ' sWorkPath is joined directly to the file name, so it must end with a path separator.
-            ' OpenDocument opens the file with its associated viewer, and any failure is reported
-            ' by the catch below.
+            ' OpenDocument hands the file to the desktop's opener; only an opener that cannot be
+            ' started is reported by the catch below.
             Dim UserGuideAfterProcess As String = sWorkPath & "MIC V6.0 User Guide.pdf"
             OpenDocument(UserGuideAfterProcess)
 
@@ -463,7 +463,9 @@ nextinv:
             ToolStripMenuItem_ShowDifferent.Checked = False
             ListView_Parameters.BeginUpdate()
 
-            ShowFuncCodeList(CType(e.Node.Parent.Tag, DriveType), CShort(e.Node.Tag), False)
+            ' Forced: the same group number of another drive, or a list emptied by a removal,
+            ' must be rebuilt too.
+            ShowFuncCodeList(CType(e.Node.Parent.Tag, DriveType), CShort(e.Node.Tag), True)
 
             ' Values are read from the drive only for groups under the first top-level node. Other
             ' groups just list their parameters.
@@ -572,6 +574,9 @@ nextinv:
                 ComboBox_ControlDriveAddress.Items.Clear()
                 ComboBox_MonitorDrive1.Items.Clear()
                 Timer_ReadStatus.Enabled = False
+                ListView_RunStatus.Items.Clear()
+                ListView_CurrentDrive.Items(0).Text = "【000】Inverter0:Disconnected"
+                ToolStripStatusLabel_CurrentDrive.Text = "【000】Inverter0:Disconnected"
                 Exit Sub
 
             ElseIf SubitemText = "Search Connected Inverter" Then

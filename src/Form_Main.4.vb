@@ -393,7 +393,7 @@ Partial Public Class Form_Main
                     CurrentDrive.isActive = True
                     ToolStripStatusLabel_AlarmText.Text = ""
                 Case &H30000
-                    ToolStripStatusLabel_AlarmText.Text = "The communication with <" & ComboBox_MonitorDrive1.Text & "> is failed!"
+                    ToolStripStatusLabel_AlarmText.Text = "The communication with <" & CurrentDrive.Desc & "> is failed!"
                     If Timer_ReadStatus_Counter = 1 Then
                         ToolStripStatusLabel_AlarmText.ForeColor = Color.Red
                         ToolStripStatusLabel_AlarmText.BackColor = System.Drawing.Color.Yellow
@@ -404,7 +404,7 @@ Partial Public Class Form_Main
                 Case Else
                     CurrentDrive.isActive = False
                     temp = iFault.ToString("X4")
-                    ToolStripStatusLabel_AlarmText.Text = "<" & ComboBox_MonitorDrive1.Text & "> is in fault state, Code: " & temp
+                    ToolStripStatusLabel_AlarmText.Text = "<" & CurrentDrive.Desc & "> is in fault state, Code: " & temp
             End Select
 
             ' A change of flash speed forces one read on this tick.
