@@ -599,7 +599,7 @@ Partial Class Form_Main
         Me.SplitContainer1.Panel2.Controls.Add(Me.Panel_Logo)
         Me.SplitContainer1.Panel2MinSize = 125
         Me.SplitContainer1.Size = New System.Drawing.Size(1008, 455)
-        Me.SplitContainer1.SplitterDistance = 304
+        Me.SplitContainer1.SplitterDistance = 230
         Me.SplitContainer1.TabIndex = 8
         '
         'SplitContainer2
@@ -987,10 +987,10 @@ Partial Class Form_Main
         '
         Me.TableLayoutPanel2.ColumnCount = 3
         Me.TableLayoutPanel2.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Absolute, 193.0!))
-        Me.TableLayoutPanel2.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Absolute, 263.0!))
+        Me.TableLayoutPanel2.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Absolute, 330.0!))
         Me.TableLayoutPanel2.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Percent, 100.0!))
-        Me.TableLayoutPanel2.Controls.Add(Me.GroupBox_RunStopControl, 0, 0)
-        Me.TableLayoutPanel2.Controls.Add(Me.GroupBox_SetCommsValue, 0, 0)
+        Me.TableLayoutPanel2.Controls.Add(Me.GroupBox_RunStopControl, 2, 0)
+        Me.TableLayoutPanel2.Controls.Add(Me.GroupBox_SetCommsValue, 1, 0)
         Me.TableLayoutPanel2.Controls.Add(Me.GroupBox_ControlDrive, 0, 0)
         Me.TableLayoutPanel2.Dock = System.Windows.Forms.DockStyle.Fill
         Me.TableLayoutPanel2.Location = New System.Drawing.Point(0, 0)
@@ -1021,7 +1021,7 @@ Partial Class Form_Main
         Me.TableLayoutPanel3.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Percent, 25.0!))
         Me.TableLayoutPanel3.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Percent, 25.0!))
         Me.TableLayoutPanel3.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Percent, 25.0!))
-        Me.TableLayoutPanel3.Controls.Add(Me.Button_RunREV, 0, 1)
+        Me.TableLayoutPanel3.Controls.Add(Me.Button_RunREV, 1, 1)
         Me.TableLayoutPanel3.Controls.Add(Me.Button_StopFree, 2, 0)
         Me.TableLayoutPanel3.Controls.Add(Me.Button_Reset, 3, 0)
         Me.TableLayoutPanel3.Controls.Add(Me.Button_StopRamp, 2, 1)
@@ -1178,8 +1178,8 @@ Partial Class Form_Main
         Me.TableLayoutPanel5.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Percent, 45.27559!))
         Me.TableLayoutPanel5.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Percent, 28.74016!))
         Me.TableLayoutPanel5.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Percent, 25.59055!))
-        Me.TableLayoutPanel5.Controls.Add(Me.Button_SetValue, 0, 0)
-        Me.TableLayoutPanel5.Controls.Add(Me.NumericUpDown_SetValue, 0, 0)
+        Me.TableLayoutPanel5.Controls.Add(Me.Button_SetValue, 2, 0)
+        Me.TableLayoutPanel5.Controls.Add(Me.NumericUpDown_SetValue, 1, 0)
         Me.TableLayoutPanel5.Controls.Add(Me.ComboBox_CommsValueName, 0, 0)
         Me.TableLayoutPanel5.Dock = System.Windows.Forms.DockStyle.Fill
         Me.TableLayoutPanel5.Location = New System.Drawing.Point(0, 0)
@@ -1211,7 +1211,6 @@ Partial Class Form_Main
         Me.NumericUpDown_SetValue.Name = "NumericUpDown_SetValue"
         Me.NumericUpDown_SetValue.Size = New System.Drawing.Size(58, 35)
         Me.NumericUpDown_SetValue.TabIndex = 8
-        Me.NumericUpDown_SetValue.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
         'ComboBox_CommsValueName
         '
@@ -1334,7 +1333,7 @@ Partial Class Form_Main
         '
         'ToolStripStatusLabel_RunStopStatus
         '
-        Me.ToolStripStatusLabel_RunStopStatus.AutoSize = False
+        Me.ToolStripStatusLabel_RunStopStatus.AutoSize = True
         Me.ToolStripStatusLabel_RunStopStatus.Name = "ToolStripStatusLabel_RunStopStatus"
         Me.ToolStripStatusLabel_RunStopStatus.Size = New System.Drawing.Size(280, 21)
         '
@@ -1362,7 +1361,7 @@ Partial Class Form_Main
         '
         'ToolStripStatusLabel_CommsSetting
         '
-        Me.ToolStripStatusLabel_CommsSetting.AutoSize = False
+        Me.ToolStripStatusLabel_CommsSetting.AutoSize = True
         Me.ToolStripStatusLabel_CommsSetting.BorderSides = System.Windows.Forms.ToolStripStatusLabelBorderSides.Left
         Me.ToolStripStatusLabel_CommsSetting.Name = "ToolStripStatusLabel_CommsSetting"
         Me.ToolStripStatusLabel_CommsSetting.Size = New System.Drawing.Size(150, 21)
