@@ -12,7 +12,7 @@ trap 'stubs/inverters.sh stop' EXIT
 runner=$(find "${NUGET_PACKAGES:-$HOME/.nuget/packages}/xunit.runner.console/2.9.3" -name xunit.console.exe -path '*net472*' | head -1)
 run=(mono "$runner" tests/DORLALIN.Tests/bin/Debug/DORLALIN.Tests.dll -noshadow -noappdomain "$@")
 # A virtual display with a window manager, which activates the dialogs as a desktop does
-[ -n "$DISPLAY" ] || run=(xvfb-run -a -s "-screen 0 1280x1024x24" sh -c 'matchbox-window-manager -use_titlebar no & exec "$@"' sh "${run[@]}")
+[ -n "$DISPLAY" ] || run=(xvfb-run -a -s "-screen 0 1280x1024x24" sh -c 'openbox & exec "$@"' sh "${run[@]}")
 set +e
 LD_PRELOAD=$root/stubs/bin/ptyshim.so MONO_IOMAP=all "${run[@]}" 2>&1 | tee tests/last-run.log | grep -v '^\s*at '
 summary=$(grep -o 'Total: [0-9]*, Errors: [0-9]*, Failed: [0-9]*' tests/last-run.log | tail -1)
