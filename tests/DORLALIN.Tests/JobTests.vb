@@ -51,7 +51,7 @@ Public Class JobTests
                 If box IsNot Nothing AndAlso box.Visible Then Exit For
             Next
             Threading.Thread.Sleep(200)
-            Dim shown = box.LabelVersion.Text & "|" & box.Text
+            Dim shown = box.LabelVersion.Text & "|" & box.Text & "|" & box.LabelProductName.UseMnemonic
             box.Invoke(New Action(AddressOf box.OKButton.PerformClick))
             Return shown
         End Function
@@ -88,7 +88,7 @@ Public Class JobTests
         ' The splash's timer opened the main window and closed itself
         Threading.Thread.Sleep(300)
         Assert.Equal({"main", "P0 - Basic function group", "【Offline】", "True"}, probe.Look())
-        Assert.Equal("Version 6.0|About DORLALIN V6.0", probe.About())
+        Assert.Equal("Version 6.0|About DORLALIN V6.0|False", probe.About())
         ' Closing the main window closes the program's last window
         probe.CloseMain()
         Dim ended = app.Join(5000)
@@ -99,9 +99,14 @@ Public Class JobTests
     <Fact>
     Public Sub SearchListsTheConnectedInverters()
         UI.Run(Sub()
+                   ' Two ranges typed one after the other: each is the range searched
+                   FormsTests.Search(3, 4)
+                   Dim main = UI.Main()
+                   Assert.Equal({"【003】Inverter3-KE600A:Fault"}, Texts(main.TreeView_DriveList.Nodes(0).Nodes.Cast(Of TreeNode)().Select(Function(n) n.Text)))
+                   UI.Captions.Clear()
                    StatusItemsSelectedChanged = False
                    FormsTests.Search(1, 3)
-                   Dim main = UI.Main()
+                   Assert.Equal({1S, 3S}, {SearchAddressFrom, SearchAddressTo})
                    Assert.Equal({"Connected Inverter【2】"}, UI.Captions)
                    Assert.Equal({"【001】Inverter1-LANRALOR:Healthy", "【003】Inverter3-KE600A:Fault"}, Texts(main.TreeView_DriveList.Nodes(0).Nodes.Cast(Of TreeNode)().Select(Function(n) n.Text)))
                    Assert.Equal(15, Node(main, 3).Nodes.Count)
@@ -129,7 +134,8 @@ Public Class JobTests
                    UI.Handler(main, "ContextMenuStrip_DriveList_ItemClicked", main.ContextMenuStrip_DriveList, New ToolStripItemClickedEventArgs(removeAll))
                    Assert.Equal(0, main.TreeView_DriveList.Nodes(0).Nodes.Count)
                    Assert.Equal("Connected Inverter【0】", main.TreeView_DriveList.Nodes(0).Text)
-                   Assert.Equal(0, main.ComboBox_MonitorDrive1.Items.Count + main.ListView_Parameters.Items.Count)
+                   Assert.Equal(0, main.ComboBox_MonitorDrive1.Items.Count + main.ListView_Parameters.Items.Count + main.ListView_RunStatus.Items.Count)
+                   Assert.Equal({"【000】Inverter0:Disconnected", "【000】Inverter0:Disconnected"}, {main.ListView_CurrentDrive.Items(0).Text, main.ToolStripStatusLabel_CurrentDrive.Text})
                    Assert.False(main.Timer_ReadStatus.Enabled)
                End Sub)
     End Sub
@@ -138,13 +144,17 @@ Public Class JobTests
     Public Sub ShowsRefreshesAndFiltersAGroup()
         UI.Run(Sub()
                    Dim main = FormsTests.Searched()
+                   ' The same group of another drive shows that drive's rows
+                   ShowGroup(main, 1, 0)
+                   ShowGroup(main, 3, 0)
+                   Assert.Equal("20.0", Row(main.ListView_Parameters, "P0-07").SubItems(3).Text)
                    ShowGroup(main, 3, 7)
                    Assert.Equal(11, main.ListView_Parameters.Items.Count)
                    Assert.Equal("60000", Row(main.ListView_Parameters, "P7-10").SubItems(2).Text)
-                   WriteFuncToINV(Drive(1), 0, 7, "12.0")
+                   UI.Paused(Function() WriteFuncToINV(Drive(1), 0, 7, "12.0"))
                    ShowGroup(main, 1, 0)
                    Assert.Equal("12.0", Row(main.ListView_Parameters, "P0-07").SubItems(2).Text)
-                   WriteFuncToINV(Drive(1), 0, 7, "15.0")
+                   UI.Paused(Function() WriteFuncToINV(Drive(1), 0, 7, "15.0"))
                    main.ToolStripMenuItem_Refresh.PerformClick()
                    Dim changed = Row(main.ListView_Parameters, "P0-07")
                    Assert.Equal("15.0", changed.SubItems(2).Text)
@@ -153,7 +163,7 @@ Public Class JobTests
                    Assert.Equal({"P0-07"}, main.ListView_Parameters.Items.Cast(Of ListViewItem)().Select(Function(x) x.Text))
                    main.ToolStripMenuItem_ShowDifferent.PerformClick()
                    Assert.Equal(13, main.ListView_Parameters.Items.Count)
-                   WriteFuncToINV(Drive(1), 0, 7, "10.0")
+                   UI.Paused(Function() WriteFuncToINV(Drive(1), 0, 7, "10.0"))
                End Sub)
     End Sub
 
@@ -179,10 +189,10 @@ Public Class JobTests
                                                       End Sub))
                    main.ToolStripMenuItem_Edit.PerformClick()
                    Assert.Equal({"Invalid Character", "Value Outside Range"}, UI.Captions)
-                   Assert.Equal(4500, ReadDriveFunc(1, &HF0, 5))
+                   Assert.Equal(4500, UI.Paused(Function() ReadDriveFunc(1, &HF0, 5)))
                    Assert.Equal("45.00", item.SubItems(2).Text)
                    Assert.Equal(Drawing.Color.MistyRose, item.BackColor)
-                   WriteFuncToINV(Drive(1), 0, 5, "50.00")
+                   UI.Paused(Function() WriteFuncToINV(Drive(1), 0, 5, "50.00"))
 
                    ' A read-only parameter is shown, not written
                    ShowGroup(main, 1, 7)
@@ -193,7 +203,7 @@ Public Class JobTests
                                                           d.OK_Button.PerformClick()
                                                       End Sub))
                    main.ToolStripMenuItem_Edit.PerformClick()
-                   Assert.Equal(100, ReadDriveFunc(1, &HF7, 6))
+                   Assert.Equal(100, UI.Paused(Function() ReadDriveFunc(1, &HF7, 6)))
 
                    ' Offline, the dialog only shows the parameter
                    main.SetOnline(False)
@@ -211,7 +221,7 @@ Public Class JobTests
         Dim file = Path.Combine(Path.GetTempPath(), "upload.KE300")
         UI.Run(Sub()
                    Dim main = FormsTests.Searched()
-                   WriteFuncToINV(Drive(1), 0, 7, "12.0")
+                   UI.Paused(Function() WriteFuncToINV(Drive(1), 0, 7, "12.0"))
                    UI.Answer(UI.On(Of Dialog_Upload)(Sub(d)
                                                         d.ComboBox_DriveList.SelectedIndex = 0
                                                         Assert.Equal(119, d.ListView_Parameters.Items.Count)
@@ -224,7 +234,7 @@ Public Class JobTests
                                                         d.Cancel_Button.PerformClick()
                                                     End Sub))
                    main.ToolStripButton_Upload.PerformClick()
-                   WriteFuncToINV(Drive(1), 0, 7, "10.0")
+                   UI.Paused(Function() WriteFuncToINV(Drive(1), 0, 7, "10.0"))
                    Dim download = ParameterTests.Dialog_DownloadInstance()
                    UI.FileOk(download.OpenFileDialog, file)
                    Assert.Equal(119, download.ListView_Parameters.Items.Count)
@@ -237,8 +247,16 @@ Public Class JobTests
         Dim file = Path.Combine(Path.GetTempPath(), "edited.KE300")
         UI.Run(Sub()
                    Dim main = UI.Main()
-                   UI.Answer(UI.On(Of Dialog_Download)(Sub(d)
-                                                          UI.FileOk(d.OpenFileDialog, sWorkPath & KE300ParaFile)
+                   Dim download = ParameterTests.Dialog_DownloadInstance()
+                   ' File > Open asks for the file as the dialog opens
+                   Dim chooser As New KeyValuePair(Of Func(Of Form, Boolean), Action(Of Form))(
+                       Function(f) f.Text = download.OpenFileDialog.Title,
+                       Sub(f)
+                           UI.FileOk(download.OpenFileDialog, sWorkPath & KE300ParaFile)
+                           f.Close()
+                       End Sub)
+                   UI.Answer(chooser, UI.On(Of Dialog_Download)(Sub(d)
+                                                          Assert.True(d.Button_SaveAs.Enabled)
                                                           Row(d.ListView_Parameters, "P0-05")
                                                           d.ToolStripMenuItem_Edit.PerformClick()
                                                       End Sub),
@@ -258,7 +276,7 @@ Public Class JobTests
                                                           UI.FileOk(d.SaveFileDialog, file)
                                                           d.Cancel_Button.PerformClick()
                                                       End Sub))
-                   main.ToolStripButton_Open.PerformClick()
+                   main.ToolStripMenuItem_Open.PerformClick()
                    Assert.Equal({"Value Outside Range"}, UI.Captions)
                    Assert.Contains(IO.File.ReadAllLines(file), Function(l) l.StartsWith("F005,P0-05,Digital setting frequency,45.00,50.00,"))
                End Sub)
@@ -277,19 +295,25 @@ Public Class JobTests
                                                           End Sub)
                    UI.Answer(choose, UI.Click("Yes"))
                    main.ToolStripButton_Download.PerformClick()
-                   Assert.Equal(4200, ReadDriveFunc(1, &HF0, 5))
+                   Assert.Equal(4200, UI.Paused(Function() ReadDriveFunc(1, &HF0, 5)))
 
                    ' A running drive refuses its stop-write parameters: each failure is named, and
                    ' the first one of the general pass asks whether to go on
-                   WriteControlWord(1, "2000", "0001")
+                   UI.Paused(Function() WriteControlWord(1, "2000", "0001"))
                    UI.Answer(choose, UI.Click("Yes"))
                    UI.Answer(Enumerable.Repeat(UI.Click("OK"), 8).ToArray())
                    UI.Answer(UI.Click("No"))
                    main.ToolStripButton_Download.PerformClick()
-                   WriteControlWord(1, "2000", "0006")
+                   UI.Paused(Function() WriteControlWord(1, "2000", "0006"))
                    Assert.Equal("Writting failure", UI.Captions.Last())
                    Assert.Equal(8, UI.Captions.Where(Function(c) c = "Communication Failure").Count())
-                   WriteFuncToINV(Drive(1), 0, 5, "50.00")
+
+                   ' Cancel part way stops the download with its message
+                   UI.Captions.Clear()
+                   UI.Answer(choose, UI.Click("Yes"), UI.On(Of Dialog_Progress)(Sub(p) p.Cancel_Button.PerformClick()), UI.Click("OK"))
+                   main.ToolStripButton_Download.PerformClick()
+                   Assert.Equal({"Download parameters to inverter", "Warning"}, UI.Captions)
+                   UI.Paused(Function() WriteFuncToINV(Drive(1), 0, 5, "50.00"))
                End Sub)
     End Sub
 
@@ -302,10 +326,11 @@ Public Class JobTests
                    UI.Wait(600)
                    Assert.Equal("540.0", main.ListView_RunStatus.Items("Status2").SubItems(2).Text)   ' bus voltage
                    Assert.Equal("", main.ToolStripStatusLabel_AlarmText.Text)
-                   WriteControlWord(3, "8000", "0012")
+                   UI.Paused(Function() WriteControlWord(3, "8000", "0012"))
                    ShowGroup(main, 3, 0)
                    UI.Wait(400)
-                   Assert.EndsWith("is in fault state, Code: 0012", main.ToolStripStatusLabel_AlarmText.Text)
+                   ' Drive 1 is monitored; the state read is that of drive 3, whose group is shown
+                   Assert.Equal("<【003】Inverter3-KE600A> is in fault state, Code: 0012", main.ToolStripStatusLabel_AlarmText.Text)
                    main.ListView_RunStatus.Items(0).Selected = True
                    main.ToolStripMenuItem_DeleteStatusItem.PerformClick()
                    Assert.Equal(4, main.ListView_RunStatus.Items.Count)
@@ -317,7 +342,7 @@ Public Class JobTests
     Public Sub RunsJogsStopsAndResetsADrive()
         UI.Run(Sub()
                    Dim main = FormsTests.Searched()
-                   Dim state = Function(address As Short) ReadDriveFunc(address, 48, 0)
+                   Dim state = Function(address As Short) UI.Paused(Function() ReadDriveFunc(address, 48, 0))
                    main.ComboBox_ControlDriveAddress.SelectedIndex = 1
                    main.Button_RunFWD.PerformClick()
                    UI.Wait(400)
@@ -334,23 +359,25 @@ Public Class JobTests
                    UI.Wait(400)
                    Assert.Equal(3, state(1))
                    Assert.Equal("Inverter 1: Stopped", main.ToolStripStatusLabel_RunStopStatus.Text)
-                   WriteControlWord(3, "8000", "0012")
+                   UI.Paused(Function() WriteControlWord(3, "8000", "0012"))
                    main.ComboBox_ControlDriveAddress.SelectedIndex = 2
                    main.Button_Reset.PerformClick()
                    UI.Wait(400)
-                   Assert.Equal(0, ReadDriveFunc(3, &H80, 0))
+                   Assert.Equal(0, UI.Paused(Function() ReadDriveFunc(3, &H80, 0)))
 
                    ' "All" broadcasts: the communication setting value reaches both drives
                    main.ComboBox_ControlDriveAddress.SelectedIndex = 0
                    Assert.Equal("The current operation mode is broadcast!", main.ToolStripStatusLabel_RunStopStatus.Text)
-                   main.NumericUpDown_SetValue.Value = 5000
+                   main.NumericUpDown_SetValue.Value = -2500
                    main.Button_SetValue.PerformClick()
                    UI.Wait(400)
-                   Assert.Equal({5000, 5000}, {ReadDriveFunc(1, &H10, 0), ReadDriveFunc(3, &H10, 0)})
+                   Assert.Equal({&HF63C, &HF63C}, {UI.Paused(Function() ReadDriveFunc(1, &H10, 0)), UI.Paused(Function() ReadDriveFunc(3, &H10, 0))})
+                   ' The drive goes on answering: its setting frequency follows the set-point's magnitude
+                   Assert.Equal(1250, UI.Paused(Function() ReadDriveFunc(3, &H10, 2)))
                    main.NumericUpDown_SetValue.Value = 0
                    main.Button_SetValue.PerformClick()
                    UI.Wait(400)
-                   WriteControlWord(3, "8000", "0012")
+                   UI.Paused(Function() WriteControlWord(3, "8000", "0012"))
                End Sub)
     End Sub
 
@@ -365,12 +392,14 @@ Public Class JobTests
                        {main.ToolStripMenuItem_RunStatus, Function() Not main.SplitContainer3.Panel2Collapsed},
                        {main.ToolStripMenuItem_DriveList, Function() Not main.SplitContainer2.Panel1Collapsed},
                        {main.ToolStripMenuItem_ParaList, Function() Not main.SplitContainer3.Panel1Collapsed}}
+                   Dim width = main.SplitContainer3.Panel1.Width
                    For Each p In panels
                        p.Key.PerformClick()
                        Assert.False(p.Value.Invoke(), p.Key.Text)
                        p.Key.PerformClick()
                        Assert.True(p.Value.Invoke(), p.Key.Text)
                    Next
+                   Assert.Equal(width, main.SplitContainer3.Panel1.Width)
                End Sub)
     End Sub
 
@@ -388,16 +417,20 @@ Public Class JobTests
         Try
             UI.Run(Sub()
                        Dim main = UI.Main()
+                       sWorkPath = Path.GetDirectoryName(GetType(Form_Main).Assembly.Location) & "\"
                        main.ToolStripMenuItem_UserGuide.PerformClick()
                        main.ToolStripButton_Help.PerformClick()
+                       main.ToolStripMenuItem_Web.PerformClick()
+                       UI.Handler(main, "Panel_Logo_MouseClick", main.Panel_Logo, New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0))
                        UI.Wait(500)
                    End Sub)
         Finally
             Environment.SetEnvironmentVariable("PATH", path_)
         End Try
-        Dim opened = IO.File.ReadAllLines(record)
-        Assert.Equal({"LANRALOR User's Manual.pdf", "MIC V6.0 User Guide.pdf"}, opened.Select(Function(f) Path.GetFileName(f)).OrderBy(Function(f) f))
-        Assert.All(opened, Sub(f) Assert.True(IO.File.Exists(f)))
+        Dim opened = IO.File.ReadAllLines(record).OrderBy(Function(f) f).ToArray()
+        Assert.Equal({"LANRALOR User's Manual.pdf", "MIC V6.0 User Guide.pdf"}, opened.Take(2).Select(Function(f) Path.GetFileName(f)))
+        Assert.All(opened.Take(2), Sub(f) Assert.True(Not f.Contains("\") AndAlso IO.File.Exists(f), f))
+        Assert.Equal({"http://www.drivevendor.example", "http://www.ixmeria.com"}, opened.Skip(2))
     End Sub
 
     <Fact>
