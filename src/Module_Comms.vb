@@ -51,8 +51,10 @@ Module Module_Comms
         'request; an exception answers address, function + &H80, code and the CRC.
         Dim expected As Integer = If(func = 3, 7, 8)
         Dim reply(7) As Byte, got As Integer = 0
-        'The windows keep working during the delay, so the time allowed for the reply starts after it
-        Delayms(nCommReadDelay)
+        'Only the progress window's Cancel is handled during the delay; a handler run meanwhile may
+        'close the port. The time allowed for the reply starts after the delay.
+        If Dialog_Progress.Visible Then Delayms(nCommReadDelay) Else Threading.Thread.Sleep(nCommReadDelay)
+        If Not port.IsOpen Then Return NoReply
         Dim watch As Stopwatch = Stopwatch.StartNew()
         Do While got < expected And watch.ElapsedMilliseconds < nCommTimeOut
             If port.BytesToRead > 0 Then

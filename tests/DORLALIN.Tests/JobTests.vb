@@ -436,11 +436,14 @@ Public Class JobTests
     <Fact>
     Public Sub ClosingTheMainWindowClosesThePort()
         UI.Run(Sub()
-                   CommsTests.Online()
-                   Dim main = UI.Main()
+                   Dim main = FormsTests.Searched()
                    Dim port = main.SerialPort
                    Assert.True(port.IsOpen)
-                   main.Close()
+                   ' The window's close comes while a poll waits for its reply
+                   main.BeginInvoke(New Action(AddressOf main.Close))
+                   UI.Handler(main, "Timer_ReadStatus_Tick", main.Timer_ReadStatus, EventArgs.Empty)
+                   UI.Wait(100)
+                   Assert.True(main.IsDisposed)
                    Assert.False(port.IsOpen)
                    Assert.True(IsOffline)
                End Sub)

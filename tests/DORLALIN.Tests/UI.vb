@@ -46,8 +46,7 @@ Friend Module UI
     End Sub
 
     ' The program's status polling runs while a test runs and is held between tests, as the last
-    ' test left it: its wait for a reply keeps the windows working, and the next test must not
-    ' start inside it
+    ' test left it
     Private PollingHeld As Boolean
     Private Sub Polling(ByVal run As Boolean)
         Dim main = Application.OpenForms.OfType(Of Form_Main)().FirstOrDefault()
@@ -135,7 +134,7 @@ Friend Module UI
     End Sub
 
     ' Talks to a drive directly, with the program's status polling paused as the program's own
-    ' callers pause it: the wait for a reply lets the windows, and so the polling, run
+    ' callers pause it
     Function Paused(Of T)(ByVal exchange As Func(Of T)) As T
         Dim timer = Main().Timer_ReadStatus, was = timer.Enabled
         timer.Enabled = False
