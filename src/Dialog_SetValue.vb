@@ -26,11 +26,12 @@ Public Class Dialog_SetValue
     ''' index CurrentDrive.Para with them.
     ''' </summary>
     Private M As Short, P As Short
-    Private Sub Dialog_SetValue_Activated(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Activated
+    Private Sub Dialog_SetValue_Activated(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Activated, MyBase.Shown
         Try
             ' Activated fires every time the dialog regains focus. This flag makes the setup below
             ' run only once, so switching windows does not re-read the drive or overwrite what the
-            ' user has typed. Load resets it.
+            ' user has typed. Load resets it. Mono drops the dialog's deactivation while a failure
+            ' box from OK is open, so the next showing raises no Activated; Shown comes with each.
             If isnotFirst Then Exit Sub
             isnotFirst = True
 

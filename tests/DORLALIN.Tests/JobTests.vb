@@ -194,6 +194,17 @@ Public Class JobTests
                    Assert.Equal(Drawing.Color.MistyRose, item.BackColor)
                    UI.Paused(Function() WriteFuncToINV(Drive(1), 0, 5, "50.00"))
 
+                   ' After a write the running drive refuses, the next edit writes the row chosen
+                   UI.Paused(Function() WriteControlWord(1, "2000", "0001"))
+                   Row(main.ListView_Parameters, "P0-00")
+                   UI.Answer(UI.On(Of Dialog_SetValue)(Sub(d) UI.PointerClick(d.OK_Button)), UI.Click("OK", True))
+                   main.ToolStripMenuItem_Edit.PerformClick()
+                   UI.Paused(Function() WriteControlWord(1, "2000", "0006"))
+                   Row(main.ListView_Parameters, "P0-03")
+                   UI.Answer(UI.On(Of Dialog_SetValue)(Sub(d) d.OK_Button.PerformClick()))
+                   main.ToolStripMenuItem_Edit.PerformClick()
+                   Assert.StartsWith("01-06-F0-03", SendCommandText)
+
                    ' A read-only parameter is shown, not written
                    ShowGroup(main, 1, 7)
                    Row(main.ListView_Parameters, "P7-06")

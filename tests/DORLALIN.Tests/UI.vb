@@ -106,16 +106,23 @@ Friend Module UI
         Next
     End Sub
 
-    ' A message box, answered with the button of this text
-    Function Click(ByVal text As String) As KeyValuePair(Of Func(Of Form, Boolean), Action(Of Form))
+    ' A message box, answered with the button of this text; with the pointer where the window
+    ' manager must see a person's click
+    Function Click(ByVal text As String, Optional ByVal pointer As Boolean = False) As KeyValuePair(Of Func(Of Form, Boolean), Action(Of Form))
         Dim button = Function(f As Form) Buttons(f).FirstOrDefault(Function(x) x.Text.Replace("&", "") = text)
         Return New KeyValuePair(Of Func(Of Form, Boolean), Action(Of Form))(
             Function(f) f.GetType().FullName.Contains("MessageBox") AndAlso button(f) IsNot Nothing,
             Sub(f)
                 Captions.Add(f.Text)
-                button(f).PerformClick()
+                If pointer Then PointerClick(button(f)) Else button(f).PerformClick()
             End Sub)
     End Function
+
+    ' Clicks a control with the X pointer (xdotool), as a person does
+    Sub PointerClick(ByVal c As Control)
+        Dim p = c.PointToScreen(New Drawing.Point(c.Width \ 2, c.Height \ 2))
+        Process.Start("xdotool", "mousemove " & p.X & " " & p.Y & " click 1")
+    End Sub
 
     ' A form of type T, handed to the action
     Function [On](Of T As Form)(ByVal action As Action(Of T)) As KeyValuePair(Of Func(Of Form, Boolean), Action(Of Form))
