@@ -293,6 +293,7 @@ Partial Public Class Form_Main
             bResume = Me.Timer_ReadStatus.Enabled
             Me.Timer_ReadStatus.Enabled = False
             Dialog_Download.ListView_Parameters.Items.Clear()
+            Dialog_Download.Text = "Download Parameters To Inverter"
             Dialog_Download.ShowDialog()
             Me.Timer_ReadStatus.Enabled = bResume
 
@@ -501,6 +502,7 @@ Partial Public Class Form_Main
             bResume = Me.Timer_ReadStatus.Enabled
             Me.Timer_ReadStatus.Enabled = False
             Dialog_Download.ListView_Parameters.Items.Clear()
+            Dialog_Download.Text = "Download Parameters To Inverter"
             Dialog_Download.ShowDialog()
             Me.Timer_ReadStatus.Enabled = bResume
 

@@ -1325,7 +1325,7 @@ Partial Class Form_Main
         '
         'ToolStripStatusLabel_CurrentDrive
         '
-        Me.ToolStripStatusLabel_CurrentDrive.AutoSize = False
+        Me.ToolStripStatusLabel_CurrentDrive.AutoSize = True
         Me.ToolStripStatusLabel_CurrentDrive.BorderSides = System.Windows.Forms.ToolStripStatusLabelBorderSides.Right
         Me.ToolStripStatusLabel_CurrentDrive.Name = "ToolStripStatusLabel_CurrentDrive"
         Me.ToolStripStatusLabel_CurrentDrive.Size = New System.Drawing.Size(210, 21)
@@ -1347,7 +1347,7 @@ Partial Class Form_Main
         'ToolStripStatusLabel_OnOffLineImage
         '
         Me.ToolStripStatusLabel_OnOffLineImage.ActiveLinkColor = System.Drawing.Color.Transparent
-        Me.ToolStripStatusLabel_OnOffLineImage.AutoSize = False
+        Me.ToolStripStatusLabel_OnOffLineImage.AutoSize = True
         Me.ToolStripStatusLabel_OnOffLineImage.BackColor = System.Drawing.Color.Red
         Me.ToolStripStatusLabel_OnOffLineImage.BorderSides = System.Windows.Forms.ToolStripStatusLabelBorderSides.All
         Me.ToolStripStatusLabel_OnOffLineImage.BorderStyle = System.Windows.Forms.Border3DStyle.Raised

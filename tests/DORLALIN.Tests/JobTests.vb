@@ -299,7 +299,11 @@ Public Class JobTests
         UI.Run(Sub()
                    Dim main = FormsTests.Searched()
                    IO.File.WriteAllLines(file, IO.File.ReadAllLines(sWorkPath & KE300ParaFile).Select(Function(l) l.Replace("P0-05,Digital setting frequency,50.00", "P0-05,Digital setting frequency,42.00")))
+                   ' After an Open, the dialog shown for a download has its own title
+                   UI.Answer(UI.On(Of Dialog_Download)(Sub(d) d.Cancel_Button.PerformClick()))
+                   main.ToolStripButton_Open.PerformClick()
                    Dim choose = UI.On(Of Dialog_Download)(Sub(d)
+                                                              Assert.Equal("Download Parameters To Inverter", d.Text)
                                                               UI.FileOk(d.OpenFileDialog, file)
                                                               d.ComboBox_DriveList.SelectedIndex = 0
                                                               d.OK_Button.PerformClick()
