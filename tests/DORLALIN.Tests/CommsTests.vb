@@ -30,16 +30,16 @@ Public Class CommsTests
                    Online()
                    Dim d = Drive1()
                    WriteToRAM = False
-                   Assert.Equal(4550, UI.Paused(Function() WriteFuncToINV(d, 0, 5, "45.50")))
+                   Assert.Equal(4550, WriteFuncToINV(d, 0, 5, "45.50"))
                    Assert.Equal(&HF0, CInt(SendCommand(2)))
                    Assert.Equal("45.50", d.Para(0, 5).MemoryValue)
-                   Assert.Equal(4550, UI.Paused(Function() ReadDriveFunc(1, &HF0, 5)))
+                   Assert.Equal(4550, ReadDriveFunc(1, &HF0, 5))
                    WriteToRAM = True
-                   Assert.Equal(4000, UI.Paused(Function() WriteFuncToINV(d, 0, 5, "40.00")))
+                   Assert.Equal(4000, WriteFuncToINV(d, 0, 5, "40.00"))
                    Assert.Equal(0, CInt(SendCommand(2)))
-                   Assert.Equal(4000, UI.Paused(Function() ReadDriveFunc(1, 0, 5)))
+                   Assert.Equal(4000, ReadDriveFunc(1, 0, 5))
                    WriteToRAM = False
-                   UI.Paused(Function() WriteFuncToINV(d, 0, 5, "50.00"))
+                   WriteFuncToINV(d, 0, 5, "50.00")
                End Sub)
     End Sub
 
@@ -49,9 +49,9 @@ Public Class CommsTests
                    Online()
                    Dim d = Drive1()
                    ' P4-09, magnification 10, signed: -12.5 goes as the two's complement of -125
-                   Assert.Equal(&HFF83, UI.Paused(Function() WriteFuncToINV(d, 4, 9, "-12.5")))
-                   Assert.Equal(&HFF83, UI.Paused(Function() ReadDriveFunc(1, &HF4, 9)))
-                   UI.Paused(Function() WriteFuncToINV(d, 4, 9, "0.0"))
+                   Assert.Equal(&HFF83, WriteFuncToINV(d, 4, 9, "-12.5"))
+                   Assert.Equal(&HFF83, ReadDriveFunc(1, &HF4, 9))
+                   WriteFuncToINV(d, 4, 9, "0.0")
                End Sub)
     End Sub
 
@@ -60,13 +60,13 @@ Public Class CommsTests
         UI.Run(Sub()
                    Online()
                    ' P7-06 is read-only; register &HF063 does not exist
-                   Assert.Equal(&H50000, UI.Paused(Function() WriteFuncToINV(Drive1(), 7, 6, "2.00")))
-                   Assert.Equal(&H10000, UI.Paused(Function() ReadDriveFunc(1, &HF0, 99)))
+                   Assert.Equal(&H50000, WriteFuncToINV(Drive1(), 7, 6, "2.00"))
+                   Assert.Equal(&H10000, ReadDriveFunc(1, &HF0, 99))
                    Dim watch = Diagnostics.Stopwatch.StartNew()
-                   Assert.Equal(&H30000, UI.Paused(Function() ReadDriveFunc(2, &HF0, 0)))
+                   Assert.Equal(&H30000, ReadDriveFunc(2, &HF0, 0))
                    Assert.InRange(watch.ElapsedMilliseconds, nCommTimeOut, nCommReadDelay + nCommTimeOut + 100)
                    Main().SetOnline(False)
-                   Assert.Equal(&H30000, UI.Paused(Function() ReadDriveFunc(1, &HF0, 10)))
+                   Assert.Equal(&H30000, ReadDriveFunc(1, &HF0, 10))
                End Sub)
     End Sub
 

@@ -151,10 +151,10 @@ Public Class JobTests
                    ShowGroup(main, 3, 7)
                    Assert.Equal(11, main.ListView_Parameters.Items.Count)
                    Assert.Equal("60000", Row(main.ListView_Parameters, "P7-10").SubItems(2).Text)
-                   UI.Paused(Function() WriteFuncToINV(Drive(1), 0, 7, "12.0"))
+                   WriteFuncToINV(Drive(1), 0, 7, "12.0")
                    ShowGroup(main, 1, 0)
                    Assert.Equal("12.0", Row(main.ListView_Parameters, "P0-07").SubItems(2).Text)
-                   UI.Paused(Function() WriteFuncToINV(Drive(1), 0, 7, "15.0"))
+                   WriteFuncToINV(Drive(1), 0, 7, "15.0")
                    main.ToolStripMenuItem_Refresh.PerformClick()
                    Dim changed = Row(main.ListView_Parameters, "P0-07")
                    Assert.Equal("15.0", changed.SubItems(2).Text)
@@ -163,7 +163,7 @@ Public Class JobTests
                    Assert.Equal({"P0-07"}, main.ListView_Parameters.Items.Cast(Of ListViewItem)().Select(Function(x) x.Text))
                    main.ToolStripMenuItem_ShowDifferent.PerformClick()
                    Assert.Equal(13, main.ListView_Parameters.Items.Count)
-                   UI.Paused(Function() WriteFuncToINV(Drive(1), 0, 7, "10.0"))
+                   WriteFuncToINV(Drive(1), 0, 7, "10.0")
                End Sub)
     End Sub
 
@@ -189,17 +189,17 @@ Public Class JobTests
                                                       End Sub))
                    main.ToolStripMenuItem_Edit.PerformClick()
                    Assert.Equal({"Invalid Character", "Value Outside Range"}, UI.Captions)
-                   Assert.Equal(4500, UI.Paused(Function() ReadDriveFunc(1, &HF0, 5)))
+                   Assert.Equal(4500, ReadDriveFunc(1, &HF0, 5))
                    Assert.Equal("45.00", item.SubItems(2).Text)
                    Assert.Equal(Drawing.Color.MistyRose, item.BackColor)
-                   UI.Paused(Function() WriteFuncToINV(Drive(1), 0, 5, "50.00"))
+                   WriteFuncToINV(Drive(1), 0, 5, "50.00")
 
                    ' After a write the running drive refuses, the next edit writes the row chosen
-                   UI.Paused(Function() WriteControlWord(1, "2000", "0001"))
+                   WriteControlWord(1, "2000", "0001")
                    Row(main.ListView_Parameters, "P0-00")
                    UI.Answer(UI.On(Of Dialog_SetValue)(Sub(d) UI.PointerClick(d.OK_Button)), UI.Click("OK", True))
                    main.ToolStripMenuItem_Edit.PerformClick()
-                   UI.Paused(Function() WriteControlWord(1, "2000", "0006"))
+                   WriteControlWord(1, "2000", "0006")
                    Row(main.ListView_Parameters, "P0-03")
                    UI.Answer(UI.On(Of Dialog_SetValue)(Sub(d) d.OK_Button.PerformClick()))
                    main.ToolStripMenuItem_Edit.PerformClick()
@@ -214,7 +214,7 @@ Public Class JobTests
                                                           d.OK_Button.PerformClick()
                                                       End Sub))
                    main.ToolStripMenuItem_Edit.PerformClick()
-                   Assert.Equal(100, UI.Paused(Function() ReadDriveFunc(1, &HF7, 6)))
+                   Assert.Equal(100, ReadDriveFunc(1, &HF7, 6))
 
                    ' Offline, the dialog only shows the parameter
                    main.SetOnline(False)
@@ -232,7 +232,7 @@ Public Class JobTests
         Dim file = Path.Combine(Path.GetTempPath(), "upload.KE300")
         UI.Run(Sub()
                    Dim main = FormsTests.Searched()
-                   UI.Paused(Function() WriteFuncToINV(Drive(1), 0, 7, "12.0"))
+                   WriteFuncToINV(Drive(1), 0, 7, "12.0")
                    UI.Answer(UI.On(Of Dialog_Upload)(Sub(d)
                                                         d.ComboBox_DriveList.SelectedIndex = 0
                                                         Assert.Equal(119, d.ListView_Parameters.Items.Count)
@@ -245,7 +245,7 @@ Public Class JobTests
                                                         d.Cancel_Button.PerformClick()
                                                     End Sub))
                    main.ToolStripButton_Upload.PerformClick()
-                   UI.Paused(Function() WriteFuncToINV(Drive(1), 0, 7, "10.0"))
+                   WriteFuncToINV(Drive(1), 0, 7, "10.0")
                    Dim download = ParameterTests.Dialog_DownloadInstance()
                    UI.FileOk(download.OpenFileDialog, file)
                    Assert.Equal(119, download.ListView_Parameters.Items.Count)
@@ -310,16 +310,16 @@ Public Class JobTests
                                                           End Sub)
                    UI.Answer(choose, UI.Click("Yes"))
                    main.ToolStripButton_Download.PerformClick()
-                   Assert.Equal(4200, UI.Paused(Function() ReadDriveFunc(1, &HF0, 5)))
+                   Assert.Equal(4200, ReadDriveFunc(1, &HF0, 5))
 
                    ' A running drive refuses its stop-write parameters: each failure is named, and
                    ' the first one of the general pass asks whether to go on
-                   UI.Paused(Function() WriteControlWord(1, "2000", "0001"))
+                   WriteControlWord(1, "2000", "0001")
                    UI.Answer(choose, UI.Click("Yes"))
                    UI.Answer(Enumerable.Repeat(UI.Click("OK"), 8).ToArray())
                    UI.Answer(UI.Click("No"))
                    main.ToolStripButton_Download.PerformClick()
-                   UI.Paused(Function() WriteControlWord(1, "2000", "0006"))
+                   WriteControlWord(1, "2000", "0006")
                    Assert.Equal("Writting failure", UI.Captions.Last())
                    Assert.Equal(8, UI.Captions.Where(Function(c) c = "Communication Failure").Count())
 
@@ -328,7 +328,7 @@ Public Class JobTests
                    UI.Answer(choose, UI.Click("Yes"), UI.On(Of Dialog_Progress)(Sub(p) p.Cancel_Button.PerformClick()), UI.Click("OK"))
                    main.ToolStripButton_Download.PerformClick()
                    Assert.Equal({"Download parameters to inverter", "Warning"}, UI.Captions)
-                   UI.Paused(Function() WriteFuncToINV(Drive(1), 0, 5, "50.00"))
+                   WriteFuncToINV(Drive(1), 0, 5, "50.00")
                End Sub)
     End Sub
 
@@ -341,7 +341,7 @@ Public Class JobTests
                    UI.Wait(600)
                    Assert.Equal("540.0", main.ListView_RunStatus.Items("Status2").SubItems(2).Text)   ' bus voltage
                    Assert.Equal("", main.ToolStripStatusLabel_AlarmText.Text)
-                   UI.Paused(Function() WriteControlWord(3, "8000", "0012"))
+                   WriteControlWord(3, "8000", "0012")
                    ShowGroup(main, 3, 0)
                    UI.Wait(400)
                    ' Drive 1 is monitored; the state read is that of drive 3, whose group is shown
@@ -357,7 +357,7 @@ Public Class JobTests
     Public Sub RunsJogsStopsAndResetsADrive()
         UI.Run(Sub()
                    Dim main = FormsTests.Searched()
-                   Dim state = Function(address As Short) UI.Paused(Function() ReadDriveFunc(address, 48, 0))
+                   Dim state = Function(address As Short) ReadDriveFunc(address, 48, 0)
                    main.ComboBox_ControlDriveAddress.SelectedIndex = 1
                    main.Button_RunFWD.PerformClick()
                    UI.Wait(400)
@@ -374,11 +374,11 @@ Public Class JobTests
                    UI.Wait(400)
                    Assert.Equal(3, state(1))
                    Assert.Equal("Inverter 1: Stopped", main.ToolStripStatusLabel_RunStopStatus.Text)
-                   UI.Paused(Function() WriteControlWord(3, "8000", "0012"))
+                   WriteControlWord(3, "8000", "0012")
                    main.ComboBox_ControlDriveAddress.SelectedIndex = 2
                    main.Button_Reset.PerformClick()
                    UI.Wait(400)
-                   Assert.Equal(0, UI.Paused(Function() ReadDriveFunc(3, &H80, 0)))
+                   Assert.Equal(0, ReadDriveFunc(3, &H80, 0))
 
                    ' "All" broadcasts: the communication setting value reaches both drives
                    main.ComboBox_ControlDriveAddress.SelectedIndex = 0
@@ -386,13 +386,13 @@ Public Class JobTests
                    main.NumericUpDown_SetValue.Value = -2500
                    main.Button_SetValue.PerformClick()
                    UI.Wait(400)
-                   Assert.Equal({&HF63C, &HF63C}, {UI.Paused(Function() ReadDriveFunc(1, &H10, 0)), UI.Paused(Function() ReadDriveFunc(3, &H10, 0))})
+                   Assert.Equal({&HF63C, &HF63C}, {ReadDriveFunc(1, &H10, 0), ReadDriveFunc(3, &H10, 0)})
                    ' The drive goes on answering: its setting frequency follows the set-point's magnitude
-                   Assert.Equal(1250, UI.Paused(Function() ReadDriveFunc(3, &H10, 2)))
+                   Assert.Equal(1250, ReadDriveFunc(3, &H10, 2))
                    main.NumericUpDown_SetValue.Value = 0
                    main.Button_SetValue.PerformClick()
                    UI.Wait(400)
-                   UI.Paused(Function() WriteControlWord(3, "8000", "0012"))
+                   WriteControlWord(3, "8000", "0012")
                End Sub)
     End Sub
 

@@ -32,7 +32,6 @@ Friend Module UI
                                       Captions.Clear()
                                       AnswerFailure = Nothing
                                       Try
-                                          Polling(True)
                                           body()
                                           If AnswerFailure IsNot Nothing Then Throw AnswerFailure
                                           Assert.True(Steps.Count = 0, "a dialog the test expected did not open")
@@ -40,19 +39,8 @@ Friend Module UI
                                       Catch ex As Exception
                                           failure = If(AnswerFailure, ex)
                                       End Try
-                                      Polling(False)
                                   End Sub))
         If failure IsNot Nothing Then Throw New Exception(failure.Message, failure)
-    End Sub
-
-    ' The program's status polling runs while a test runs and is held between tests, as the last
-    ' test left it
-    Private PollingHeld As Boolean
-    Private Sub Polling(ByVal run As Boolean)
-        Dim main = Application.OpenForms.OfType(Of Form_Main)().FirstOrDefault()
-        If main Is Nothing Then Return
-        If Not run Then PollingHeld = main.Timer_ReadStatus.Enabled
-        main.Timer_ReadStatus.Enabled = run And PollingHeld
     End Sub
 
     Private Sub Loop_()
@@ -139,18 +127,6 @@ Friend Module UI
         dialog.FileName = name
         Handler(dialog, "OnFileOk", New ComponentModel.CancelEventArgs())
     End Sub
-
-    ' Talks to a drive directly, with the program's status polling paused as the program's own
-    ' callers pause it
-    Function Paused(Of T)(ByVal exchange As Func(Of T)) As T
-        Dim timer = Main().Timer_ReadStatus, was = timer.Enabled
-        timer.Enabled = False
-        Try
-            Return exchange()
-        Finally
-            timer.Enabled = was
-        End Try
-    End Function
 
     ' Types into a number box as a person does: its edit box's text changes, and the box takes
     ' it into Value as it sees fit
