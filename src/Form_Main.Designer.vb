@@ -692,7 +692,7 @@ Partial Class Form_Main
         '
         'ColumnHeader9
         '
-        Me.ColumnHeader9.Width = 300
+        Me.ColumnHeader9.Width = 400
         '
         'ImageList_Drive
         '

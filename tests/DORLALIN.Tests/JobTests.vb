@@ -110,6 +110,9 @@ Public Class JobTests
                    Assert.Equal({"Connected Inverter【2】"}, UI.Captions)
                    Assert.Equal({"【001】Inverter1-LANRALOR:Healthy", "【003】Inverter3-KE600A:Fault"}, Texts(main.TreeView_DriveList.Nodes(0).Nodes.Cast(Of TreeNode)().Select(Function(n) n.Text)))
                    Assert.Equal(15, Node(main, 3).Nodes.Count)
+                   ' The header above the tree shows the first drive's whole text beside its icon
+                   Assert.Equal("【001】Inverter1-LANRALOR:Healthy", main.ListView_CurrentDrive.Items(0).Text)
+                   Assert.InRange(TextRenderer.MeasureText(main.ListView_CurrentDrive.Items(0).Text, main.ListView_CurrentDrive.Font).Width + main.ImageList_Drive.ImageSize.Width, 0, main.ColumnHeader9.Width)
                    Assert.Equal({"【None】", "【001】Inverter1-LANRALOR", "【003】Inverter3-KE600A"}, Texts(main.ComboBox_MonitorDrive1.Items))
                    Assert.Equal({"【000】All", "【001】Inverter1-LANRALOR", "【003】Inverter3-KE600A"}, Texts(main.ComboBox_ControlDriveAddress.Items))
                    ' The first group of the first drive, with the values the drive holds
