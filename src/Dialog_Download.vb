@@ -66,8 +66,8 @@ Public Class Dialog_Download
             DriveAddress = Val(Mid(ComboBox_DriveList.Text, 2, 3))
             CurrentDownloadDrive = Drive(DriveAddress)
 
-            'execute download
-            DownloadToINV()
+            'execute download; the dialog stays open where it was declined, cancelled or failed
+            If Not DownloadToINV() Then Exit Sub
             Me.DialogResult = Windows.Forms.DialogResult.OK
             Me.Close()
         Catch ex As Exception
@@ -165,6 +165,7 @@ Public Class Dialog_Download
             ' so the rebuild below is the one that stays.
             ToolStripMenuItem_ShowDifferent.Checked = False
             ListView_Parameters.Items.Clear()
+            ListView_Parameters.Groups.Clear()
             ListView_Parameters.GridLines = True
             ListView_Parameters.BeginUpdate()
             ParaCount = 0
@@ -315,6 +316,7 @@ Public Class Dialog_Download
                     'refresh the listview
                     Item = New ListViewItem
                     ListView_Parameters.Items.Clear()
+                    ListView_Parameters.Groups.Clear()
                     ListView_Parameters.GridLines = True
                     ListView_Parameters.BeginUpdate()
                     gg = 0
@@ -409,17 +411,18 @@ Public Class Dialog_Download
 
     ''' <summary>
     ''' Asks for confirmation, writes the fixed codes, then writes every writable, non-reserved
-    ''' entry in group and code order, with a progress dialog and cancel.
+    ''' entry in group and code order, with a progress dialog and cancel. True once the whole pass
+    ''' has run.
     ''' </summary>
-    Private Sub DownloadToINV()
+    Private Function DownloadToINV() As Boolean
         Dim G, i As Int16
         Dim DError As Int32
 
         Try
             If ListView_Parameters.Items.Count <= 0 Then
-                Exit Sub
+                Exit Function
             Else
-                If MessageBox.Show("The action will download all the value of function code in the list to the selected inverter, this will cover the inverter current Settings." & vbCrLf & "Advice: Stop the inverter first before doing this!" & vbCrLf & vbCrLf & "OK to proceed?", "Download parameters to inverter", MessageBoxButtons.YesNo, MessageBoxIcon.Exclamation, MessageBoxDefaultButton.Button1) = Windows.Forms.DialogResult.No Then Exit Sub
+                If MessageBox.Show("The action will download all the value of function code in the list to the selected inverter, this will cover the inverter current Settings." & vbCrLf & "Advice: Stop the inverter first before doing this!" & vbCrLf & vbCrLf & "OK to proceed?", "Download parameters to inverter", MessageBoxButtons.YesNo, MessageBoxIcon.Exclamation, MessageBoxDefaultButton.Button1) = Windows.Forms.DialogResult.No Then Exit Function
             End If
 
             Dialog_Progress.ProgressBar.Minimum = 0    '设置进度条的最小值
@@ -485,7 +488,7 @@ Public Class Dialog_Download
                         '在项目属性里设置了“应该关闭的窗体”，不用设置,否则窗体无法关闭
                         Dialog_Progress.Close()
                         MessageBox.Show("This download action has been cancelled.", "Warning", MessageBoxButtons.OK, MessageBoxIcon.Error)
-                        Exit Sub
+                        Exit Function
                     End If
                     ' Reserved entries and read-only entries (CanWrite 2) are skipped but still
                     ' advance the progress bar.
@@ -498,7 +501,7 @@ Public Class Dialog_Download
                                 ' with the next entry.
                                 If MessageBox.Show("Function Code " & CurrentEditDrive.Para(G, i).ParaName & ": " & CurrentEditDrive.Para(G, i).Desc & vbCrLf & "is failed to be written to inverter,OK to proceed?", "Writting failure", MessageBoxButtons.YesNo, MessageBoxIcon.Exclamation, MessageBoxDefaultButton.Button1) = Windows.Forms.DialogResult.No Then
                                     Dialog_Progress.Close()
-                                    Exit Sub
+                                    Exit Function
                                 End If
                             End If
                         End If
@@ -516,12 +519,13 @@ Public Class Dialog_Download
             Loop
 
             Dialog_Progress.Close()
+            Return True
 
         Catch ex As Exception
             MessageBox.Show(Me, ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
             WriteLog(ex)
         End Try
-    End Sub
+    End Function
 
 #End Region
 

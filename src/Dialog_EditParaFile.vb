@@ -2,9 +2,9 @@ Public Class Dialog_EditParaFile
 
     Dim isnotFirst As Boolean
     Dim M, P As Int16
-    Dim mMax, mMin As Integer
+    Dim mMax, mMin As Double
     Dim Unitage As Single
-    Dim newVal As Integer
+    Dim newVal As Double
 
     Private Sub Dialog_EditParaFile_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
         isnotFirst = False
@@ -117,11 +117,12 @@ Public Class Dialog_EditParaFile
                         End If
                     Next
             End Select '判断格式完毕
-            ' newVal and the bounds are Integer, so a decimal entry is rounded before the range
-            ' test: 99.4 passes a maximum of 99, while 99.6 becomes 100 and fails.
-            newVal = Val(Trim(TextBox_CurrentValue.Text)) '新值
-            mMax = Val(Trim(TextBox_Max.Text)) '最大值
-            mMin = Val(Trim(TextBox_Min.Text)) '最小值
+            ' The entry and the bounds are compared unrounded, and for a hex parameter all three
+            ' are read as hex: "&" keeps four digits above 7FFF positive.
+            Dim hx As Boolean = CurrentEditDrive.Para(M, P).Style = 1
+            newVal = If(hx, Val("&H" & Trim(TextBox_CurrentValue.Text) & "&"), Val(Trim(TextBox_CurrentValue.Text))) '新值
+            mMax = If(hx, Val("&H" & Trim(TextBox_Max.Text) & "&"), Val(Trim(TextBox_Max.Text))) '最大值
+            mMin = If(hx, Val("&H" & Trim(TextBox_Min.Text) & "&"), Val(Trim(TextBox_Min.Text))) '最小值
             ' Empty text skips the range test and is never stored, but OK still closes and saves
             ' the EEPROM choice.
             If (newVal > mMax Or newVal < mMin) And Trim(TextBox_CurrentValue.Text) <> "" Then
@@ -154,7 +155,7 @@ XXX:
     Private Function GetShowStr(ByVal gg As Int16, ByVal ii As Int16, ByVal vVal As String) As String
         GetShowStr = ""
         Try
-            Dim mval As Single, BigVal As Integer
+            Dim mval As Single, BigVal As Long
             Select Case CurrentEditDrive.Para(M, P).Style '参数数据类型
                 Case 0 '浮点数
                     mval = Val(vVal)

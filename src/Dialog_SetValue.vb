@@ -137,9 +137,9 @@ Public Class Dialog_SetValue
             WriteLog(ee)
         End Try
     End Sub
-    Private mMax As Integer, mMin As Integer, Unitage As Single
+    Private mMax As Double, mMin As Double, Unitage As Single
 
-    Private newVal As Integer
+    Private newVal As Double
 
     Private Sub OK_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OK_Button.Click
         Dim Msg As String
@@ -183,11 +183,12 @@ Public Class Dialog_SetValue
 
             End Select
 
-            ' CInt rounds the Val result, so "12.6" is compared as 13. Val also stops at the first
-            ' character it cannot use.
-            newVal = CInt(Val(Trim(TextBox_CurrentValue.Text)))
-            mMax = CInt(Val(Trim(TextBox_Max.Text)))
-            mMin = CInt(Val(Trim(TextBox_Min.Text)))
+            ' The entry and the bounds are compared unrounded, and for a hex parameter all three
+            ' are read as hex. Val also stops at the first character it cannot use.
+            Dim hx As Boolean = CurrentDrive.Para(M, P).Style = 1
+            newVal = If(hx, Val("&H" & Trim(TextBox_CurrentValue.Text) & "&"), Val(Trim(TextBox_CurrentValue.Text)))
+            mMax = If(hx, Val("&H" & Trim(TextBox_Max.Text) & "&"), Val(Trim(TextBox_Max.Text)))
+            mMin = If(hx, Val("&H" & Trim(TextBox_Min.Text) & "&"), Val(Trim(TextBox_Min.Text)))
             If newVal > mMax Or newVal < mMin Then
                 ' Empty text skips the range error. The write below is skipped too, so OK just
                 ' closes.

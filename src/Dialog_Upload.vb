@@ -77,6 +77,7 @@ Public Class Dialog_Upload
             DriveAddress = Val(Mid$(ComboBox_DriveList.Text, 2, 3))
             Dim lv As New ListViewItem               '声明一个新的ListViewItem对象
             Me.ListView_Parameters.Items.Clear()    'Clear listview display
+            Me.ListView_Parameters.Groups.Clear()
             Me.ListView_Parameters.GridLines = True
             Me.ListView_Parameters.BeginUpdate()    'BeginUpdateListview to prevent flash
 
@@ -309,6 +310,7 @@ Public Class Dialog_Upload
                     DriveAddress = Val(Mid$(ComboBox_DriveList.Text, 2, 3))
                     lvNewItem = New ListViewItem               '声明一个新的ListViewItem对象
                     Me.ListView_Parameters.Items.Clear()    'Clear listview display
+                    Me.ListView_Parameters.Groups.Clear()
                     Me.ListView_Parameters.GridLines = True
                     Me.ListView_Parameters.BeginUpdate()    'BeginUpdateListview to prevent flash
 

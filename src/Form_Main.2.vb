@@ -318,12 +318,13 @@ Partial Public Class Form_Main
                 (ComboBox_MonitorDrive1.Text = "")) Then
                 Exit Sub
             End If
-            ' Stop/Start restarts the timer after the dialog even if it was off before, unlike the
-            ' Enabled save-and-restore used by the upload and download handlers.
+            ' Polling pauses while the dialog is open and returns to its earlier state, as in the
+            ' upload and download handlers.
+            Dim bResume As Boolean = Me.Timer_ReadStatus.Enabled
             Me.Timer_ReadStatus.Stop()
             Dialog_MonitorSet.ShowDialog()
 
-            Me.Timer_ReadStatus.Start()
+            Me.Timer_ReadStatus.Enabled = bResume
 
         Catch ex As Exception
             MessageBox.Show(Me, ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)

@@ -24,8 +24,10 @@ Partial Public Class Form_Main
         Dim DrivePower As Single
         Dim Readout As Integer
         Dim response As DialogResult
-        Dim TimerState As Boolean
+        Dim TimerState As Boolean = Timer_ReadStatus.Enabled
         Dim NewNode, NewGroup As TreeNode
+        ' The group names as the program set them before any search
+        Static StandardGroupName() As String = CType(KE300GroupName.Clone(), String())
 
         Try
             If IsOffline Then
@@ -59,7 +61,7 @@ Partial Public Class Form_Main
             End If
 
             ' Status polling is paused during the scan so it does not use the serial port at the
-            ' same time; the previous state is put back after the loop.
+            ' same time; the previous state is put back after the loop, a cancel or a failure.
             TimerState = Timer_ReadStatus.Enabled
             Timer_ReadStatus.Enabled = False
             ' The progress range equals the address range, so setting Value to the current address
@@ -87,7 +89,9 @@ Partial Public Class Form_Main
                     ComboBox_MonitorDrive1.Items.Add("【None】")
                     ComboBox_ControlDriveAddress.Items.Clear()
                     TreeView_DriveList.Nodes(0).Nodes.Clear()
+                    TreeView_DriveList.Nodes(0).Text = "Connected Inverter【0】"
                     Dialog_Progress.Close()
+                    Timer_ReadStatus.Enabled = TimerState
                     MessageBox.Show("This action has been cancelled." & vbCrLf _
                             & "The inverter list will be clear!", "Warning", MessageBoxButtons.OK, MessageBoxIcon.Hand)
                     Exit Sub
@@ -109,6 +113,8 @@ Partial Public Class Form_Main
                     Case 30000, 30001, 40960, 40976, 50, 41024, 60000 _
                         , 41136, 40977, 40978, 40985, 40993
 
+                        ' Each drive starts from the standard names; the solar pump models rename six.
+                        StandardGroupName.CopyTo(KE300GroupName, 0)
                         Select Case StatusAddr
                             Case 30000
                                 ParanameInMsg = "LANRALOR"
@@ -258,8 +264,13 @@ nextinv:
                 MessageBox.Show("Failed to detect the inverter! " & vbCrLf _
                             & "Please check the communication cable or make sure the communication setting is correct." _
                             , "Connected Inverter【0】", MessageBoxButtons.OK, MessageBoxIcon.Warning)
-                ' With no drives found, the control combo loses its "All" entry too.
+                ' With no drives found, the control combo loses its "All" entry too, and the
+                ' list and labels of the drives searched before are cleared.
                 ComboBox_ControlDriveAddress.Items.Clear()
+                TreeView_DriveList.Nodes(0).Text = "Connected Inverter【0】"
+                ListView_Parameters.Items.Clear()
+                ListView_CurrentDrive.Items(0).Text = "【000】Inverter0:Disconnected"
+                ToolStripStatusLabel_CurrentDrive.Text = "【000】Inverter0:Disconnected"
                 ToolStripButton_SelectStatusItem.Enabled = False
                 Exit Sub
             Else
@@ -310,6 +321,7 @@ nextinv:
             MessageBox.Show(Me, ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
 
             ErrorLog.WriteLog(ex)
+            Timer_ReadStatus.Enabled = TimerState
         End Try
     End Sub
 
@@ -378,11 +390,12 @@ nextinv:
 
     Private Sub ToolStripButton_SelectDrive_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton_SelectStatusItem.Click
         Try
-            ' The status timer is stopped while the modal dialog is open and restarted afterwards,
-            ' whatever its earlier state.
+            ' The status timer is stopped while the modal dialog is open and then returns to its
+            ' earlier state.
+            Dim bResume As Boolean = Timer_ReadStatus.Enabled
             Timer_ReadStatus.Stop()
             Dialog_MonitorSet.ShowDialog()
-            Timer_ReadStatus.Start()
+            Timer_ReadStatus.Enabled = bResume
         Catch ex As Exception
 
             MessageBox.Show(Me, ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -573,6 +586,7 @@ nextinv:
                 ListView_Parameters.Items.Clear()
                 ComboBox_ControlDriveAddress.Items.Clear()
                 ComboBox_MonitorDrive1.Items.Clear()
+                ComboBox_MonitorDrive1.Items.Add("【None】")
                 Timer_ReadStatus.Enabled = False
                 ListView_RunStatus.Items.Clear()
                 ListView_CurrentDrive.Items(0).Text = "【000】Inverter0:Disconnected"

@@ -286,7 +286,7 @@ Partial Public Class Form_Main
 
     Private Sub ToolStripMenuItem_DeleteStatusItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem_DeleteStatusItem.Click
         Try
-            If ListView_RunStatus.Items.Count = 0 Then Exit Sub
+            If ListView_RunStatus.SelectedItems.Count = 0 Then Exit Sub
 
             ListView_RunStatus.Items.RemoveAt(ListView_RunStatus.SelectedItems.Item(0).Index)
         Catch ex As Exception
@@ -298,11 +298,11 @@ Partial Public Class Form_Main
     Private Sub ToolStripMenuItem_AddStatusItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem_AddStatusItem.Click
         Try
             If ComboBox_MonitorDrive1.SelectedIndex = 0 Or ComboBox_MonitorDrive1.Text = "" Then Exit Sub
-            ' Polling stops while the dialog is open and restarts afterwards, whatever its earlier
-            ' state.
+            ' Polling stops while the dialog is open and then returns to its earlier state.
+            Dim bResume As Boolean = Timer_ReadStatus.Enabled
             Timer_ReadStatus.Stop()
             Dialog_MonitorSet.ShowDialog()
-            Timer_ReadStatus.Start()
+            Timer_ReadStatus.Enabled = bResume
         Catch ex As Exception
             MessageBox.Show(Me, ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
             ErrorLog.WriteLog(ex)
@@ -312,9 +312,10 @@ Partial Public Class Form_Main
     Private Sub ToolStripMenuItem_SetFlashSpeed_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem_SetFlashSpeed.Click
         Try
             If ComboBox_MonitorDrive1.SelectedIndex = 0 Or ComboBox_MonitorDrive1.Text = "" Then Exit Sub
+            Dim bResume As Boolean = Timer_ReadStatus.Enabled
             Timer_ReadStatus.Stop()
             Dialog_MonitorSet.ShowDialog()
-            Timer_ReadStatus.Start()
+            Timer_ReadStatus.Enabled = bResume
         Catch ex As Exception
             MessageBox.Show(Me, ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
             ErrorLog.WriteLog(ex)

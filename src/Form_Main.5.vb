@@ -141,9 +141,9 @@ Partial Public Class Form_Main
             ' A result of &H10000 leaves the row, its Tag and MemoryValue unchanged.
             If tmp = &H10000 Then Exit Sub
 
-            ' Tag holds the last raw value read. An unchanged value skips the update unless
-            ' ForceFlesh is set.
-            If ForceFlesh = False And ListView_Parameters.Items(idx).Tag = tmp Then Exit Sub 'value not change 
+            ' Tag holds the last raw value read, and is empty until the first read. An unchanged
+            ' value skips the update unless ForceFlesh is set.
+            If ForceFlesh = False And Object.Equals(ListView_Parameters.Items(idx).Tag, tmp) Then Exit Sub 'value not change 
 
             ListView_Parameters.Items(idx).Tag = tmp
             SelectedDrive.Para(group, address).MemoryValue = GenValue(group, address, tmp)

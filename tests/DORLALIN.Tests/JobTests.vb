@@ -137,7 +137,8 @@ Public Class JobTests
                    UI.Handler(main, "ContextMenuStrip_DriveList_ItemClicked", main.ContextMenuStrip_DriveList, New ToolStripItemClickedEventArgs(removeAll))
                    Assert.Equal(0, main.TreeView_DriveList.Nodes(0).Nodes.Count)
                    Assert.Equal("Connected Inverter【0】", main.TreeView_DriveList.Nodes(0).Text)
-                   Assert.Equal(0, main.ComboBox_MonitorDrive1.Items.Count + main.ListView_Parameters.Items.Count + main.ListView_RunStatus.Items.Count)
+                   Assert.Equal(0, main.ListView_Parameters.Items.Count + main.ListView_RunStatus.Items.Count)
+                   Assert.Equal({"【None】"}, Texts(main.ComboBox_MonitorDrive1.Items))
                    Assert.Equal({"【000】Inverter0:Disconnected", "【000】Inverter0:Disconnected"}, {main.ListView_CurrentDrive.Items(0).Text, main.ToolStripStatusLabel_CurrentDrive.Text})
                    Assert.False(main.Timer_ReadStatus.Enabled)
                End Sub)
@@ -183,7 +184,7 @@ Public Class JobTests
                                                           d.OK_Button.PerformClick()
                                                       End Sub), UI.Click("OK"),
                              UI.On(Of Dialog_SetValue)(Sub(d)
-                                                          d.TextBox_CurrentValue.Text = "60"
+                                                          d.TextBox_CurrentValue.Text = "50.4"
                                                           d.OK_Button.PerformClick()
                                                       End Sub), UI.Click("OK"),
                              UI.On(Of Dialog_SetValue)(Sub(d)
@@ -218,6 +219,16 @@ Public Class JobTests
                                                       End Sub))
                    main.ToolStripMenuItem_Edit.PerformClick()
                    Assert.Equal(100, ReadDriveFunc(1, &HF7, 6))
+                   ' A hex value is read as hex against its bounds (0 to 9999)
+                   Row(main.ListView_Parameters, "P7-01")
+                   UI.Captions.Clear()
+                   UI.Answer(UI.On(Of Dialog_SetValue)(Sub(d)
+                                                          d.TextBox_CurrentValue.Text = "FFFF"
+                                                          d.OK_Button.PerformClick()
+                                                      End Sub), UI.Click("OK"), UI.On(Of Dialog_SetValue)(Sub(d) d.Cancel_Button.PerformClick()))
+                   main.ToolStripMenuItem_Edit.PerformClick()
+                   Assert.Equal({"Value Outside Range"}, UI.Captions)
+                   Assert.Equal(&H1F, ReadDriveFunc(1, &HF7, 1))
 
                    ' Offline, the dialog only shows the parameter
                    main.SetOnline(False)
@@ -276,13 +287,21 @@ Public Class JobTests
                                                       End Sub),
                              UI.On(Of Dialog_EditParaFile)(Sub(d)
                                                               Assert.Equal("50.00", d.TextBox_Max.Text)
-                                                              d.TextBox_CurrentValue.Text = "70"
+                                                              d.TextBox_CurrentValue.Text = "50.4"
                                                               d.OK_Button.PerformClick()
                                                           End Sub), UI.Click("OK"),
                              UI.On(Of Dialog_EditParaFile)(Sub(d)
                                                               d.TextBox_CurrentValue.Text = "45"
                                                               d.OK_Button.PerformClick()
                                                           End Sub),
+                             UI.On(Of Dialog_Download)(Sub(d)
+                                                          Row(d.ListView_Parameters, "P7-01")
+                                                          d.ToolStripMenuItem_Edit.PerformClick()
+                                                      End Sub),
+                             UI.On(Of Dialog_EditParaFile)(Sub(d)
+                                                              d.TextBox_CurrentValue.Text = "FFFF"
+                                                              d.OK_Button.PerformClick()
+                                                          End Sub), UI.Click("OK"), UI.On(Of Dialog_EditParaFile)(Sub(d) d.Cancel_Button.PerformClick()),
                              UI.On(Of Dialog_Download)(Sub(d)
                                                           Assert.Equal("45.00", d.ListView_Parameters.Items("P0-05").SubItems(2).Text)
                                                           d.ToolStripMenuItem_ShowDifferent.PerformClick()
@@ -291,7 +310,7 @@ Public Class JobTests
                                                           d.Cancel_Button.PerformClick()
                                                       End Sub))
                    main.ToolStripMenuItem_Open.PerformClick()
-                   Assert.Equal({"Value Outside Range"}, UI.Captions)
+                   Assert.Equal({"Value Outside Range", "Value Outside Range"}, UI.Captions)
                    Assert.Contains(IO.File.ReadAllLines(file), Function(l) l.StartsWith("F005,P0-05,Digital setting frequency,45.00,50.00,"))
                End Sub)
     End Sub
@@ -320,7 +339,7 @@ Public Class JobTests
                    WriteControlWord(1, "2000", "0001")
                    UI.Answer(choose, UI.Click("Yes"))
                    UI.Answer(Enumerable.Repeat(UI.Click("OK"), 8).ToArray())
-                   UI.Answer(UI.Click("No"))
+                   UI.Answer(UI.Click("No"), UI.On(Of Dialog_Download)(Sub(d) d.Cancel_Button.PerformClick()))
                    main.ToolStripButton_Download.PerformClick()
                    WriteControlWord(1, "2000", "0006")
                    Assert.Equal("Writting failure", UI.Captions.Last())
@@ -328,7 +347,8 @@ Public Class JobTests
 
                    ' Cancel part way stops the download with its message
                    UI.Captions.Clear()
-                   UI.Answer(choose, UI.Click("Yes"), UI.On(Of Dialog_Progress)(Sub(p) p.Cancel_Button.PerformClick()), UI.Click("OK"))
+                   UI.Answer(choose, UI.Click("Yes"), UI.On(Of Dialog_Progress)(Sub(p) p.Cancel_Button.PerformClick()), UI.Click("OK"),
+                             UI.On(Of Dialog_Download)(Sub(d) d.Cancel_Button.PerformClick()))
                    main.ToolStripButton_Download.PerformClick()
                    Assert.Equal({"Download parameters to inverter", "Warning"}, UI.Captions)
                    WriteFuncToINV(Drive(1), 0, 5, "50.00")
