@@ -118,11 +118,10 @@ Public Class Dialog_EditParaFile
                     Next
             End Select '判断格式完毕
             ' The entry and the bounds are compared unrounded, and for a hex parameter all three
-            ' are read as hex: "&" keeps four digits above 7FFF positive.
-            Dim hx As Boolean = CurrentEditDrive.Para(M, P).Style = 1
-            newVal = If(hx, Val("&H" & Trim(TextBox_CurrentValue.Text) & "&"), Val(Trim(TextBox_CurrentValue.Text))) '新值
-            mMax = If(hx, Val("&H" & Trim(TextBox_Max.Text) & "&"), Val(Trim(TextBox_Max.Text))) '最大值
-            mMin = If(hx, Val("&H" & Trim(TextBox_Min.Text) & "&"), Val(Trim(TextBox_Min.Text))) '最小值
+            ' are read as hex.
+            newVal = StyledValue(TextBox_CurrentValue.Text, CurrentEditDrive.Para(M, P).Style) '新值
+            mMax = StyledValue(TextBox_Max.Text, CurrentEditDrive.Para(M, P).Style) '最大值
+            mMin = StyledValue(TextBox_Min.Text, CurrentEditDrive.Para(M, P).Style) '最小值
             ' Empty text skips the range test and is never stored, but OK still closes and saves
             ' the EEPROM choice.
             If (newVal > mMax Or newVal < mMin) And Trim(TextBox_CurrentValue.Text) <> "" Then

@@ -185,10 +185,9 @@ Public Class Dialog_SetValue
 
             ' The entry and the bounds are compared unrounded, and for a hex parameter all three
             ' are read as hex. Val also stops at the first character it cannot use.
-            Dim hx As Boolean = CurrentDrive.Para(M, P).Style = 1
-            newVal = If(hx, Val("&H" & Trim(TextBox_CurrentValue.Text) & "&"), Val(Trim(TextBox_CurrentValue.Text)))
-            mMax = If(hx, Val("&H" & Trim(TextBox_Max.Text) & "&"), Val(Trim(TextBox_Max.Text)))
-            mMin = If(hx, Val("&H" & Trim(TextBox_Min.Text) & "&"), Val(Trim(TextBox_Min.Text)))
+            newVal = StyledValue(TextBox_CurrentValue.Text, CurrentDrive.Para(M, P).Style)
+            mMax = StyledValue(TextBox_Max.Text, CurrentDrive.Para(M, P).Style)
+            mMin = StyledValue(TextBox_Min.Text, CurrentDrive.Para(M, P).Style)
             If newVal > mMax Or newVal < mMin Then
                 ' Empty text skips the range error. The write below is skipped too, so OK just
                 ' closes.

@@ -61,8 +61,8 @@ Partial Public Class Form_Main
             End If
 
             ' Status polling is paused during the scan so it does not use the serial port at the
-            ' same time; the previous state is put back after the loop, a cancel or a failure.
-            TimerState = Timer_ReadStatus.Enabled
+            ' same time; the state saved as the handler began is put back after the loop, a cancel
+            ' or a failure.
             Timer_ReadStatus.Enabled = False
             ' The progress range equals the address range, so setting Value to the current address
             ' stays in range.

@@ -29,6 +29,12 @@ Module Module_Parameter
         index = CShort(Val(Mid(name, 4)))
     End Sub
 
+    'The number a text stands for in a parameter's display style: hex for style 1 (the trailing "&"
+    'keeps four digits above 7FFF positive), decimal otherwise, unrounded
+    Function StyledValue(ByVal text As String, ByVal style As Short) As Double
+        Return If(style = 1, Val("&H" & Trim(text) & "&"), Val(Trim(text)))
+    End Function
+
     'A value divided by its magnification, with as many decimals as the magnification has zeros
     Function ScaleValue(ByVal value As Integer, ByVal exponent As Integer) As String
         If exponent <= 1 Then Return value.ToString()
