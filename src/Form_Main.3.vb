@@ -265,8 +265,10 @@ nextinv:
                             & "Please check the communication cable or make sure the communication setting is correct." _
                             , "Connected Inverter【0】", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                 ' With no drives found, the control combo loses its "All" entry too, and the
-                ' list and labels of the drives searched before are cleared.
+                ' list and labels of the drives searched before are cleared; monitoring is set
+                ' to 【None】, which blanks the status values and stops reading them.
                 ComboBox_ControlDriveAddress.Items.Clear()
+                ComboBox_MonitorDrive1.SelectedIndex = 0
                 TreeView_DriveList.Nodes(0).Text = "Connected Inverter【0】"
                 ListView_Parameters.Items.Clear()
                 ListView_CurrentDrive.Items(0).Text = "【000】Inverter0:Disconnected"
