@@ -244,42 +244,42 @@ Partial Public Class Form_Main
 
                 Select Case ControlWord
 
-                    Case 0
+                    Case IsIdl
                         'No control command, quit immediately
                         Exit Sub
-                    Case 1
+                    Case RunFWD
                         ' Commands 1–7 are written to register "2000" as the same number in four
                         ' hex digits.
                         nRetval = WriteControlWord(ControlDriveAddress, "2000", "0001")
-                    Case 2
+                    Case RunREV
                         nRetval = WriteControlWord(ControlDriveAddress, "2000", "0002")
-                    Case 3
+                    Case JogFWD
                         nRetval = WriteControlWord(ControlDriveAddress, "2000", "0003")
-                    Case 4
+                    Case JogREV
                         nRetval = WriteControlWord(ControlDriveAddress, "2000", "0004")
-                    Case 5
+                    Case StopFree
                         nRetval = WriteControlWord(ControlDriveAddress, "2000", "0005")
-                    Case 6
+                    Case StopRamp
                         nRetval = WriteControlWord(ControlDriveAddress, "2000", "0006")
                         ' A successful stop updates the label at once and skips the read-back
                         ' below.
                         If nRetval <= &HFFFF Then
                             ToolStripStatusLabel_RunStopStatus.Text = "Inverter " & ControlDriveAddress & ": Stopped"
-                            ControlWord = 0 'Reset control word
+                            ControlWord = IsIdl 'Reset control word
                             Exit Sub
                         End If
-                    Case 7
+                    Case Reset
                         nRetval = WriteControlWord(ControlDriveAddress, "2000", "0007")
-                    Case 8
+                    Case SetCommsValue
                         Dim tmp As String = Trim(NumericUpDown_SetValue.Text)
-                        ' Command 8 sends the set-point box text to parameter (16, 0) of
+                        ' SetCommsValue sends the set-point box text to parameter (16, 0) of
                         ' CurrentControlDrive rather than ControlDriveAddress.
                         nRetval = WriteFuncToINV(CurrentControlDrive, 16, 0, tmp) 'the value is written to parameter (010,0000)
                 End Select
 
                 ' &H50000 means the drive refuses the function, so retrying cannot succeed.
                 If nRetval = &H50000 Then 'function disabled by constrains
-                    ControlWord = 0 'NO retry is necessary
+                    ControlWord = IsIdl 'NO retry is necessary
                     Exit Sub
                 End If
 
@@ -289,7 +289,7 @@ Partial Public Class Form_Main
                 If nRetval <= &HFFFF Then Exit Do
             Loop
 
-            ControlWord = 0 'Reset control word, no matter failed or not, the retried should restart from the control panel
+            ControlWord = IsIdl 'Reset control word, no matter failed or not, the retried should restart from the control panel
             'verify if it is success by read the status of the drives
             nRetval = ReadDriveFunc(ControlDriveAddress, 48, 0) '0x30
             Select Case nRetval

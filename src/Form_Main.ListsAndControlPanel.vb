@@ -333,18 +333,18 @@ Partial Public Class Form_Main
             bTimer = Timer_ReadStatus.Enabled 'close the timer
             Timer_ReadStatus.Enabled = False
 
-            ' A released jog button leaves its tag at 1. This tick then sends ramp stop (6) and
+            ' A released jog button leaves its tag at 1. This tick then sends StopRamp and
             ' clears the tag, so a jog does not stay active after release.
             If Button_JogFWD.Tag = 1 Then
-                ControlCMD = 6
+                ControlCMD = StopRamp
                 Button_JogFWD.Tag = 0
             End If
             If Button_JogREV.Tag = 1 Then
-                ControlCMD = 6
+                ControlCMD = StopRamp
                 Button_JogREV.Tag = 0
             End If
 
-            If ControlCMD <> 0 Then
+            If ControlCMD <> IsIdl Then
                 ' The address is read from the combo at send time, so a command goes to the drive
                 ' selected when the tick runs, not when the button was clicked.
                 ControlDriveAddress = CShort(Val(Mid(CStr(ComboBox_ControlDriveAddress.SelectedItem), 2, 3)))
@@ -385,7 +385,7 @@ Partial Public Class Form_Main
             ' recovers.
             ToolStripStatusLabel_AlarmText.BackColor = ToolStripStatusLabel_CommsSetting.BackColor
 
-            ' 0 means no fault and &H30000 a failed link. Any other value is shown as a hex fault
+            ' 0 means no fault and NoReply a failed link. Any other value is shown as a hex fault
             ' code of at least four digits, so 18 shows as 0012. A failed link leaves isActive
             ' unchanged.
             iFault = ReadDriveFunc(CurrentDrive.Address, &H80S, 0)
@@ -393,7 +393,7 @@ Partial Public Class Form_Main
                 Case 0
                     CurrentDrive.isActive = True
                     ToolStripStatusLabel_AlarmText.Text = ""
-                Case &H30000
+                Case NoReply
                     ToolStripStatusLabel_AlarmText.Text = "The communication with <" & CurrentDrive.Desc & "> is failed!"
                     If Timer_ReadStatus_Counter = 1 Then
                         ToolStripStatusLabel_AlarmText.ForeColor = Color.Red
@@ -458,7 +458,7 @@ Partial Public Class Form_Main
             ' iFault here holds the &H80 result, so no status read happens while the link has
             ' failed. StatusFlashEnabled stays set, so the read runs on the first tick after the
             ' link returns, unless level 0 or 【None】 clears it first.
-            If StatusFlashEnabled = True And iFault <> &H30000 Then
+            If StatusFlashEnabled = True And iFault <> NoReply Then
                 ReadStatus()
                 Timer_ReadStatus_Count = 0
                 StatusFlashEnabled = False
@@ -508,8 +508,8 @@ Partial Public Class Form_Main
     Private Sub Button_SetValue_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_SetValue.Click
         Try
             ' Queued only when no other command is pending. The timer sends it on the next tick.
-            If ControlCMD = 0 Then
-                ControlCMD = 8
+            If ControlCMD = IsIdl Then
+                ControlCMD = SetCommsValue
             End If
         Catch ex As Exception
             MessageBox.Show(Me, ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -532,51 +532,51 @@ Partial Public Class Form_Main
     End Sub
 
     Private Sub Button_RunFWD_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_RunFWD.Click
-        If ControlCMD <> 0 Then Exit Sub
-        ControlCMD = 1
+        If ControlCMD <> IsIdl Then Exit Sub
+        ControlCMD = RunFWD
     End Sub
 
     Private Sub Button_StopFree_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_StopFree.Click
-        If ControlCMD <> 0 Then Exit Sub
-        ControlCMD = 5
+        If ControlCMD <> IsIdl Then Exit Sub
+        ControlCMD = StopFree
     End Sub
 
     Private Sub Button_StopRamp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_StopRamp.Click
-        If ControlCMD <> 0 Then Exit Sub
-        ControlCMD = 6
+        If ControlCMD <> IsIdl Then Exit Sub
+        ControlCMD = StopRamp
     End Sub
 
     Private Sub Button_Reset_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_Reset.Click
-        If ControlCMD <> 0 Then Exit Sub
-        ControlCMD = 7
+        If ControlCMD <> IsIdl Then Exit Sub
+        ControlCMD = Reset
     End Sub
 
     Private Sub Button_RunREV_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_RunREV.Click
-        If ControlCMD <> 0 Then Exit Sub
-        ControlCMD = 2
+        If ControlCMD <> IsIdl Then Exit Sub
+        ControlCMD = RunREV
     End Sub
 
     ''' <summary>
     ''' Jog is queued on press, and the matching release queues ramp stop.
     ''' </summary>
     Private Sub Button_JogFWD_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Button_JogFWD.MouseDown
-        If ControlCMD <> 0 Then Exit Sub
-        ControlCMD = 3
+        If ControlCMD <> IsIdl Then Exit Sub
+        ControlCMD = JogFWD
     End Sub
 
     Private Sub Button_JogFWD_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Button_JogFWD.MouseUp
         ' Overwrites whatever is pending, so a release always ends the jog.
-        ControlCMD = 6
+        ControlCMD = StopRamp
         Button_JogFWD.Tag = 1
     End Sub
 
     Private Sub Button_JogREV_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Button_JogREV.MouseDown
-        If ControlCMD <> 0 Then Exit Sub
-        ControlCMD = 4
+        If ControlCMD <> IsIdl Then Exit Sub
+        ControlCMD = JogREV
     End Sub
 
     Private Sub Button_JogREV_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Button_JogREV.MouseUp
-        ControlCMD = 6
+        ControlCMD = StopRamp
         Button_JogREV.Tag = 1
     End Sub
 

@@ -65,7 +65,7 @@ Partial Public Class Form_Main
             ' These are the starting communication settings. bCOMMNeedInit is False, so no port
             ' setup is requested at load.
             nCurrentMode = 2
-            nCommPriority = 10
+            nCommPriority = nCommPriority_Idle
             bJustStartup = True
             bCOMMNeedInit = False
             CurrentCommsIdx = "COM1"

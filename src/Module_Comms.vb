@@ -160,7 +160,7 @@ Module Module_Comms
         Select Case code
             Case &H10000
                 text = "The inverter has no such parameter."
-            Case &H30000
+            Case NoReply
                 text = "The inverter does not answer. Please check the communication cable and settings."
             Case &H50000
                 text = "The inverter refuses this value: the parameter is read-only, or cannot be changed while running."
