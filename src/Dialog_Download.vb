@@ -288,13 +288,13 @@ Public Class Dialog_Download
      ToolStripMenuItem_ShowDifferent.CheckStateChanged
         Dim i As Int16
         Dim Item As ListViewItem
-        Static DifferentParameters() As ListViewItem
+        Static lvBackUpItem() As ListViewItem
         Try
             Select Case ToolStripMenuItem_ShowDifferent.CheckState
                 Case CheckState.Checked
-                    ReDim DifferentParameters(ListView_Parameters.Items.Count)
+                    ReDim lvBackUpItem(ListView_Parameters.Items.Count)
                     For i = 0 To ListView_Parameters.Items.Count - 1
-                        DifferentParameters(i) = ListView_Parameters.Items(i)
+                        lvBackUpItem(i) = ListView_Parameters.Items(i)
                     Next
 
                     'remove the same parameters from listview

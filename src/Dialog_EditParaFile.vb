@@ -79,11 +79,11 @@ Public Class Dialog_EditParaFile
     Private Sub OK_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OK_Button.Click
         Try
             Dim strTemp1, newMemVal As String
-            Dim Signal As Int16
+            Dim k As Int16
             Select Case CurrentEditDrive.Para(M, P).Style '参数数据类型
                 Case 0 '十进制
-                    For Signal = 1 To Len(TextBox_CurrentValue.Text)
-                        strTemp1 = Mid(TextBox_CurrentValue.Text, Signal, 1)
+                    For k = 1 To Len(TextBox_CurrentValue.Text)
+                        strTemp1 = Mid(TextBox_CurrentValue.Text, k, 1)
                         ' Codes 48 to 57 are "0" to "9"; point, comma and minus are also let
                         ' through. Empty text skips the loop.
                         If (Asc(strTemp1) > 57 Or Asc(strTemp1) < 48) And strTemp1 <> "." And strTemp1 <> "," And strTemp1 <> "-" Then
@@ -94,8 +94,8 @@ Public Class Dialog_EditParaFile
                         End If
                     Next
                 Case 1 '十六进制
-                    For Signal = 1 To Len(TextBox_CurrentValue.Text)
-                        strTemp1 = Mid(TextBox_CurrentValue.Text, Signal, 1)
+                    For k = 1 To Len(TextBox_CurrentValue.Text)
+                        strTemp1 = Mid(TextBox_CurrentValue.Text, k, 1)
                         ' Accepted codes are 48-57 ("0"-"9"), 65-70 ("A"-"F") and 97-102
                         ' ("a"-"f").
                         If (Asc(strTemp1) <= 57 And Asc(strTemp1) >= 48) Or (Asc(strTemp1) <= 70 And Asc(strTemp1) >= 65) Or (Asc(strTemp1) <= 102 And Asc(strTemp1) >= 97) Then
@@ -107,8 +107,8 @@ Public Class Dialog_EditParaFile
                         End If
                     Next
                 Case 2 '纯二进制码
-                    For Signal = 1 To Len(TextBox_CurrentValue.Text)
-                        strTemp1 = Mid(TextBox_CurrentValue.Text, Signal, 1)
+                    For k = 1 To Len(TextBox_CurrentValue.Text)
+                        strTemp1 = Mid(TextBox_CurrentValue.Text, k, 1)
                         If Asc(strTemp1) > 57 Or Asc(strTemp1) < 48 Then
                             MessageBox.Show("You should enter arabic numerals 0～9!", "Invalid Character", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
                             TextBox_CurrentValue.Focus()
@@ -133,9 +133,9 @@ Public Class Dialog_EditParaFile
 
             newMemVal = GetShowStr(M, P, Trim(TextBox_CurrentValue.Text))
             If CurrentEditDrive.Para(M, P).CanWrite <> 2 Then
-                If TextBox_CurrentValue.Text = "" Then GoTo XXX
+                If TextBox_CurrentValue.Text = "" Then GoTo NotStored
                 CurrentEditDrive.Para(M, P).MemoryValue = newMemVal
-XXX:
+NotStored:
             End If '只读参数不赋值
             WriteToRAM = Not CheckBox_EEPROM.Checked
             Me.DialogResult = DialogResult.OK

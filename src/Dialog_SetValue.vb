@@ -142,7 +142,7 @@ Public Class Dialog_SetValue
     Private newVal As Double
 
     Private Sub OK_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OK_Button.Click
-        Dim Msg As String
+        Dim ch As String
         Dim v As String
         Dim k As Short, nn As Integer
         Try
@@ -151,8 +151,8 @@ Public Class Dialog_SetValue
             Select Case CurrentDrive.Para(M, P).Style
                 Case 0
                     For k = 1 To Len(TextBox_CurrentValue.Text)
-                        Msg = Mid(TextBox_CurrentValue.Text, k, 1)
-                        If (Asc(Msg) > Asc("9") Or Asc(Msg) < Asc("0")) And Msg <> "." And Msg <> "," And Msg <> "-" Then
+                        ch = Mid(TextBox_CurrentValue.Text, k, 1)
+                        If (Asc(ch) > Asc("9") Or Asc(ch) < Asc("0")) And ch <> "." And ch <> "," And ch <> "-" Then
                             MessageBox.Show("You should enter point,minus or arabic numerals 0～9!", "Invalid Character", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
                             TextBox_CurrentValue.Focus()
                             TextBox_CurrentValue.SelectAll()
@@ -161,8 +161,8 @@ Public Class Dialog_SetValue
                     Next k
                 Case 1
                     For k = 1 To Len(TextBox_CurrentValue.Text)
-                        Msg = Mid(TextBox_CurrentValue.Text, k, 1)
-                        If (Asc(Msg) <= Asc("9") And Asc(Msg) >= Asc("0")) Or (Asc(Msg) <= Asc("F") And Asc(Msg) >= Asc("A")) Or (Asc(Msg) <= Asc("f") And Asc(Msg) >= Asc("a")) Then
+                        ch = Mid(TextBox_CurrentValue.Text, k, 1)
+                        If (Asc(ch) <= Asc("9") And Asc(ch) >= Asc("0")) Or (Asc(ch) <= Asc("F") And Asc(ch) >= Asc("A")) Or (Asc(ch) <= Asc("f") And Asc(ch) >= Asc("a")) Then
                         Else
                             MessageBox.Show("You should enter arabic numerals 0～9, capital A～F or lowercase a～f!", "Invalid Character", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
                             TextBox_CurrentValue.Focus()
@@ -172,8 +172,8 @@ Public Class Dialog_SetValue
                     Next k
                 Case 2
                     For k = 1 To Len(TextBox_CurrentValue.Text)
-                        Msg = Mid(TextBox_CurrentValue.Text, k, 1)
-                        If (Asc(Msg) > Asc("9") Or Asc(Msg) < Asc("0")) Then
+                        ch = Mid(TextBox_CurrentValue.Text, k, 1)
+                        If (Asc(ch) > Asc("9") Or Asc(ch) < Asc("0")) Then
                             MessageBox.Show("You should enter arabic numerals 0～9!", "Invalid Character", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
                             TextBox_CurrentValue.Focus()
                             TextBox_CurrentValue.SelectAll()

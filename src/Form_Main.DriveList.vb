@@ -10,12 +10,12 @@ Partial Public Class Form_Main
 
 #Region "Tab - Drive List"
     Private Sub ToolStripButton_AddDrive_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton_AddDrive.Click
-        Dim ParanameInMsg As String = "LANRALOR"
+        Dim ModelName As String = "LANRALOR"
         Dim NewDrive As New DriveType
 
-        Dim StatusAddr As Integer
-        Dim PowerArray(,) As Parameter = New Parameter(255, 100) {}
-        Dim MyPara(39) As Parameter
+        Dim ModelCode As Integer
+        Dim ParaArray(,) As Parameter = New Parameter(255, 100) {}
+        Dim StatusArray(39) As Parameter
         Dim CurDriveAdd As Short
         ' This local shadows the field of the same name, so the group loop below starts at 0 for
         ' each drive and leaves the field used by double-click alone.
@@ -99,15 +99,15 @@ Partial Public Class Form_Main
 
                 ' The reply from register 247/10 is the model code that selects the parameter
                 ' file; codes not listed below add nothing, and the address is skipped.
-                StatusAddr = ReadDriveFunc(CurDriveAdd, 247, 10)
+                ModelCode = ReadDriveFunc(CurDriveAdd, 247, 10)
 
                 ' A result of 65536 or more is treated as no usable reply; the address is skipped
                 ' but still gets the 30 ms pause.
-                If StatusAddr >= 65536 Then
+                If ModelCode >= 65536 Then
                     GoTo nextinv
                 End If
 
-                Select Case StatusAddr
+                Select Case ModelCode
 
                     'Online drive, add it!
                     Case 30000, 30001, 40960, 40976, 50, 41024, 60000 _
@@ -115,19 +115,19 @@ Partial Public Class Form_Main
 
                         ' Each drive starts from the standard names; the solar pump models rename six.
                         StandardGroupName.CopyTo(KE300GroupName, 0)
-                        Select Case StatusAddr
+                        Select Case ModelCode
                             Case 30000
-                                ParanameInMsg = "LANRALOR"
+                                ModelName = "LANRALOR"
                             Case 30001
-                                ParanameInMsg = "LANRALOR"
+                                ModelName = "LANRALOR"
                             Case 50
-                                ParanameInMsg = "GESI"
+                                ModelName = "GESI"
                             Case 40960
-                                ParanameInMsg = "LANRALOR"
+                                ModelName = "LANRALOR"
                             Case 41136
-                                ParanameInMsg = "LANRALOR"
+                                ModelName = "LANRALOR"
                             Case 40976
-                                ParanameInMsg = "SPIN"
+                                ModelName = "SPIN"
                                 'Modify the "P2", "P8", "PA", "PB", "PC", "PD" Group's name
                                 KE300GroupName(2) = "P2 - Reserved group"
                                 KE300GroupName(8) = "P8 - Reserved group"
@@ -136,7 +136,7 @@ Partial Public Class Form_Main
                                 KE300GroupName(12) = "PC - Special parameters group for solar pump inverter"
                                 KE300GroupName(13) = "PD - Reserved group"
                             Case 40977
-                                ParanameInMsg = "SPIN"
+                                ModelName = "SPIN"
                                 'Modify the "P2", "P8", "PA", "PB", "PC", "PD" Group's name
                                 KE300GroupName(2) = "P2 - Reserved group"
                                 KE300GroupName(8) = "P8 - Reserved group"
@@ -145,7 +145,7 @@ Partial Public Class Form_Main
                                 KE300GroupName(12) = "PC - Special parameters group for solar pump inverter"
                                 KE300GroupName(13) = "PD - Reserved group"
                             Case 40985
-                                ParanameInMsg = "SPIN"
+                                ModelName = "SPIN"
                                 'Modify the "P2", "P8", "PA", "PB", "PC", "PD" Group's name
                                 KE300GroupName(2) = "P2 - Reserved group"
                                 KE300GroupName(8) = "P8 - Reserved group"
@@ -154,7 +154,7 @@ Partial Public Class Form_Main
                                 KE300GroupName(12) = "PC - Special parameters group for solar pump inverter"
                                 KE300GroupName(13) = "PD - Reserved group"
                             Case 40993
-                                ParanameInMsg = "SPIN"
+                                ModelName = "SPIN"
                                 'Modify the "P2", "P8", "PA", "PB", "PC", "PD" Group's name
                                 KE300GroupName(2) = "P2 - Reserved group"
                                 KE300GroupName(8) = "P8 - Reserved group"
@@ -163,7 +163,7 @@ Partial Public Class Form_Main
                                 KE300GroupName(12) = "PC - Special parameters group for solar pump inverter"
                                 KE300GroupName(13) = "PD - Reserved group"
                             Case 40978
-                                ParanameInMsg = "SPIN-P"
+                                ModelName = "SPIN-P"
                                 'Modify the "P2", "P8", "PA", "PB", "PC", "PD" Group's name
                                 KE300GroupName(2) = "P2 - Reserved group"
                                 KE300GroupName(8) = "P8 - Reserved group"
@@ -172,9 +172,9 @@ Partial Public Class Form_Main
                                 KE300GroupName(12) = "PC - Special parameters group for solar pump inverter"
                                 KE300GroupName(13) = "PD - Reserved group"
                             Case 41024
-                                ParanameInMsg = "KE300A-04"
+                                ModelName = "KE300A-04"
                             Case 60000
-                                ParanameInMsg = "KE600A"
+                                ModelName = "KE600A"
                         End Select
 
                         'Read the Rated power value
@@ -189,35 +189,35 @@ Partial Public Class Form_Main
                             StatusInfo = "Fault"
                         End If
 
-                        PowerArray = ReadParameterInfoFromFile(ParanameInMsg)
+                        ParaArray = ReadParameterInfoFromFile(ModelName)
                         ' Above 55 the display scale of group 1 entries 3 and 6 to 10 is changed;
                         ' this must run after the file is loaded or the load would overwrite it.
                         If DrivePower > 55 Then
-                            PowerArray(1, 3).Exponent = 10
-                            PowerArray(1, 6).Exponent = 10000
-                            PowerArray(1, 7).Exponent = 10000
-                            PowerArray(1, 8).Exponent = 1000
-                            PowerArray(1, 9).Exponent = 100
-                            PowerArray(1, 10).Exponent = 10
+                            ParaArray(1, 3).Exponent = 10
+                            ParaArray(1, 6).Exponent = 10000
+                            ParaArray(1, 7).Exponent = 10000
+                            ParaArray(1, 8).Exponent = 1000
+                            ParaArray(1, 9).Exponent = 100
+                            ParaArray(1, 10).Exponent = 10
                         End If
 
-                        MyPara = InitialStatusArray(ParanameInMsg)
+                        StatusArray = InitialStatusArray(ModelName)
 
                         NewDrive.Name = "Inverter" & CStr(CurDriveAdd)
-                        NewDrive.Type = ParanameInMsg
+                        NewDrive.Type = ModelName
                         NewDrive.Address = CurDriveAdd
                         ' Description example: address 5 and type LANRALOR give
                         ' "【005】Inverter5-LANRALOR". The removal handlers find combo entries by
                         ' this text, so it must stay unique per address.
-                        NewDrive.Desc = "【" & CurDriveAdd.ToString("D3") & "】" & "Inverter" & CStr(CurDriveAdd) & "-" & ParanameInMsg
+                        NewDrive.Desc = "【" & CurDriveAdd.ToString("D3") & "】" & "Inverter" & CStr(CurDriveAdd) & "-" & ModelName
                         NewDrive.Power = DrivePower
                         ' The port settings in use at scan time are stored with the drive.
                         NewDrive.CommsIdx = SerialPort.PortName
                         NewDrive.baud = SerialPort.BaudRate
                         NewDrive.Parity = SerialPort.Parity
                         NewDrive.StopBits = SerialPort.StopBits
-                        NewDrive.Para = PowerArray
-                        NewDrive.Status = MyPara
+                        NewDrive.Para = ParaArray
+                        NewDrive.Status = StatusArray
 
                         DriveCount = DriveCount + 1
 
@@ -390,7 +390,7 @@ nextinv:
 
     End Sub
 
-    Private Sub ToolStripButton_SelectDrive_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton_SelectStatusItem.Click
+    Private Sub ToolStripButton_SelectStatusItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton_SelectStatusItem.Click
         Try
             ' The status timer is stopped while the modal dialog is open and then returns to its
             ' earlier state.
@@ -408,12 +408,12 @@ nextinv:
 
     End Sub
 
-    ' Set to online
+    ' Shown while online: switches to offline
     Private Sub ToolStripButton_Online_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton_Online.Click
         ToolStripMenuItem_Offline.PerformClick()
     End Sub
 
-    ' Set to offline
+    ' Shown while offline: switches to online
     Private Sub ToolStripButton_Offline_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton_Offline.Click
         ToolStripMenuItem_Online.PerformClick()
     End Sub

@@ -11,14 +11,14 @@ Partial Public Class Form_Main
     '----------------------------------------------------------------------------------------------------------------------------------------------
     'Display parameters of the selected group
     '----------------------------------------------------------------------------------------------------------------------------------------------
-    Private Sub ShowFuncCodeList(ByVal SelectedDrive As DriveType, ByVal Group As Short, ByVal ForceFlesh As Boolean)
+    Private Sub ShowFuncCodeList(ByVal SelectedDrive As DriveType, ByVal Group As Short, ByVal ForceRefresh As Boolean)
 
         Dim idx As Short
         Dim lstSubItem As New ListViewItem
 
-        ' The grid is rebuilt only when the group changes or ForceFlesh is set. The group is
+        ' The grid is rebuilt only when the group changes or ForceRefresh is set. The group is
         ' recorded before the rebuild, so a failed rebuild still counts as the displayed group.
-        If Group = nFuncCurrentGroup And ForceFlesh = False Then Exit Sub 'not refresh if already displayed and not force refresh 
+        If Group = nFuncCurrentGroup And ForceRefresh = False Then Exit Sub 'not refresh if already displayed and not force refresh 
         nFuncCurrentGroup = Group
 
         Try
@@ -54,7 +54,7 @@ Partial Public Class Form_Main
     '----------------------------------------------------------------------------------------------------------------------------------------------
     '刷新当前功能组的所有参数
     '----------------------------------------------------------------------------------------------------------------------------------------------
-    Sub RefreshValues(ByVal ForceFlesh As Boolean)
+    Sub RefreshValues(ByVal ForceRefresh As Boolean)
 
         Dim idx As Short
         Dim SavedStatus As Boolean
@@ -98,7 +98,7 @@ Partial Public Class Form_Main
                 End If
 
                 ' Rows are read from CurrentDrive, whatever drive the grid was built from.
-                FlushItem(CurrentDrive, idx, ForceFlesh)
+                FlushItem(CurrentDrive, idx, ForceRefresh)
 
                 'take a rest
                 Delayms(30)
@@ -115,7 +115,7 @@ Partial Public Class Form_Main
     '----------------------------------------------------------------------------------------------------------------------------------------------
     'Refresh a single item 
     '----------------------------------------------------------------------------------------------------------------------------------------------
-    Private Sub FlushItem(ByVal SelectedDrive As DriveType, ByVal idx As Short, ByVal ForceFlesh As Boolean)
+    Private Sub FlushItem(ByVal SelectedDrive As DriveType, ByVal idx As Short, ByVal ForceRefresh As Boolean)
 
         Dim group, address As Short
         Dim tmp As Integer
@@ -142,8 +142,8 @@ Partial Public Class Form_Main
             If tmp = &H10000 Then Exit Sub
 
             ' Tag holds the last raw value read, and is empty until the first read. An unchanged
-            ' value skips the update unless ForceFlesh is set.
-            If ForceFlesh = False And Object.Equals(ListView_Parameters.Items(idx).Tag, tmp) Then Exit Sub 'value not change 
+            ' value skips the update unless ForceRefresh is set.
+            If ForceRefresh = False And Object.Equals(ListView_Parameters.Items(idx).Tag, tmp) Then Exit Sub 'value not change 
 
             ListView_Parameters.Items(idx).Tag = tmp
             SelectedDrive.Para(group, address).MemoryValue = GenValue(group, address, tmp)

@@ -189,16 +189,16 @@ Partial Public Class Form_Main
         End Try
     End Sub
 
-    Dim tempijestos() As ListViewItem
+    Dim lvBackUpItem() As ListViewItem
     Private Sub ToolStripMenuItem_ShowDifferent_CheckStateChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem_ShowDifferent.CheckStateChanged
         Try
             Select Case ToolStripMenuItem_ShowDifferent.CheckState
                 Case CheckState.Checked
                     ' One slot more than the item count. The last entry stays Nothing and ends the
                     ' restore loop below.
-                    ReDim tempijestos(ListView_Parameters.Items.Count)
+                    ReDim lvBackUpItem(ListView_Parameters.Items.Count)
                     For i As Short = 0 To CShort(ListView_Parameters.Items.Count - 1)
-                        tempijestos(i) = ListView_Parameters.Items(i)
+                        lvBackUpItem(i) = ListView_Parameters.Items(i)
                     Next
 
                     ListView_Parameters.BeginUpdate()
@@ -221,8 +221,8 @@ Partial Public Class Form_Main
                     ListView_Parameters.Items.Clear()
                     ListView_Parameters.BeginUpdate()
                     Dim i As Short = 0
-                    While tempijestos(i) Is Nothing = False
-                        ListView_Parameters.Items.Add(tempijestos(i))
+                    While lvBackUpItem(i) IsNot Nothing
+                        ListView_Parameters.Items.Add(lvBackUpItem(i))
                         i += 1
                     End While
                     ListView_Parameters.EndUpdate()
@@ -596,7 +596,7 @@ Partial Public Class Form_Main
 #End Region
 
 #Region "Resize"
-    Private Sub TabPage1_SizeChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles TabPage_ControlPanel.SizeChanged
+    Private Sub TabPage_ControlPanel_SizeChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles TabPage_ControlPanel.SizeChanged
         Try
             ' The panel stays at least 800 wide. Errors here are only logged, so resizing never
             ' raises a message box.
