@@ -159,7 +159,6 @@ Public Class Dialog_Download
             ' with fewer than 12 fields, leaves the previous parameters and list in place.
             CurrentEditDrive.Para = Para
 
-            Item = New ListViewItem
             ' Unchecking raises CheckStateChanged, whose rebuild reads CurrentEditDrive.Para, so
             ' it must come after the new array is stored above; the list is cleared right after,
             ' so the rebuild below is the one that stays.
@@ -314,7 +313,6 @@ Public Class Dialog_Download
                 ' filtered appear.
                 Case CheckState.Unchecked
                     'refresh the listview
-                    Item = New ListViewItem
                     ListView_Parameters.Items.Clear()
                     ListView_Parameters.Groups.Clear()
                     ListView_Parameters.GridLines = True

@@ -19,8 +19,7 @@ Public Class Dialog_EditParaFile
         Try
             If isnotFirst = True Then Exit Sub
             isnotFirst = True
-            Dim mSn As String = Trim(Dialog_Download.ListView_Parameters.FocusedItem.Text)
-            DropGroupIndex(mSn, M, P)
+            DropGroupIndex(Trim(Dialog_Download.ListView_Parameters.FocusedItem.Text), M, P)
             GroupBox_SetValue.Text = CurrentEditDrive.Para(M, P).ParaName
             Label_Desc.Text = CurrentEditDrive.Para(M, P).Desc
             TextBox_CurrentValue.Text = CurrentEditDrive.Para(M, P).MemoryValue '原有值写入文本框
@@ -30,7 +29,6 @@ Public Class Dialog_EditParaFile
             ' carries over to the next time the dialog opens.
             CheckBox_EEPROM.Checked = Not WriteToRAM
 
-            Dim strCommon As String = CurrentEditDrive.Para(M, P).Common
             ' CanWrite = 2 marks a read-only parameter; OK then leaves its stored value unchanged.
             If CurrentEditDrive.Para(M, P).CanWrite = 2 Then
                 Me.Text = "Read-Only"
@@ -45,16 +43,14 @@ Public Class Dialog_EditParaFile
             ' this bound.
             If Strings.Left(Trim(CurrentEditDrive.Para(M, P).Min), 1) = "P" Then
                 Dim ig As Int16, ii As Int16
-                Dim mss As String = Trim(CurrentEditDrive.Para(M, P).Min)
-                DropGroupIndex(mss, ig, ii)
+                DropGroupIndex(Trim(CurrentEditDrive.Para(M, P).Min), ig, ii)
                 TextBox_Min.Text = CurrentEditDrive.Para(ig, ii).MemoryValue
             Else
                 TextBox_Min.Text = CurrentEditDrive.Para(M, P).Min
             End If
             If Strings.Left(Trim(CurrentEditDrive.Para(M, P).Max), 1) = "P" Then
                 Dim ig As Int16, ii As Int16
-                Dim mss As String = Trim(CurrentEditDrive.Para(M, P).Max)
-                DropGroupIndex(mss, ig, ii)
+                DropGroupIndex(Trim(CurrentEditDrive.Para(M, P).Max), ig, ii)
                 TextBox_Max.Text = CurrentEditDrive.Para(ig, ii).MemoryValue
             Else
                 ' These two parameters limit each other so their sum stays within 100: if 6-9

@@ -36,13 +36,9 @@ Public Class Dialog_SetValue
             isnotFirst = True
 
             Dim MinMax As Integer
-            Dim subGroup As Short, subPara As Short
 
-            Dim ss As String
             ' If no list item has focus this throws, and the Catch below shows the error.
-            ss = Trim(Form_Main.ListView_Parameters.FocusedItem.Text)
-
-            DropGroupIndex(ss, M, P)
+            DropGroupIndex(Trim(Form_Main.ListView_Parameters.FocusedItem.Text), M, P)
 
             GroupBox_SetValue.Text = CurrentDrive.Para(M, P).ParaName
             Label_Desc.Text = CurrentDrive.Para(M, P).Desc
@@ -94,8 +90,7 @@ Public Class Dialog_SetValue
             If Strings.Left(Trim(CurrentDrive.Para(M, P).Min), 1) = "P" Then
 
                 DropGroupIndex(Trim(CurrentDrive.Para(M, P).Min), gg, ii)
-                subGroup = gg + 240 : subPara = ii
-                MinMax = ReadDriveFunc(CurrentDrive.Address, subGroup, subPara)
+                MinMax = ReadDriveFunc(CurrentDrive.Address, gg + 240, ii)
 
                 ' A read result above 65535 is treated as failure (InfoTip uses the same limit).
                 ' The box then keeps its previous text.
@@ -108,8 +103,7 @@ Public Class Dialog_SetValue
 
             If Strings.Left(Trim(CurrentDrive.Para(M, P).Max), 1) = "P" Then
                 DropGroupIndex(Trim(CurrentDrive.Para(M, P).Max), gg, ii)
-                subGroup = gg + 240 : subPara = ii
-                MinMax = ReadDriveFunc(CurrentDrive.Address, subGroup, subPara)
+                MinMax = ReadDriveFunc(CurrentDrive.Address, gg + 240, ii)
 
                 If MinMax <= 65535 Then
                     TextBox_Max.Text = GenValue(gg, ii, MinMax)
@@ -270,7 +264,7 @@ Public Class Dialog_SetValue
                     ' instead of -1.
                     v3 = CInt(Val("&H" & vVal & "&"))
 
-                    Select Case CShort(Len(CurrentDrive.Para(M, P).DefaultValue))
+                    Select Case Len(CurrentDrive.Para(M, P).DefaultValue)
                         Case 1
                             r = UCase(v3.ToString("X1"))
                         Case 2

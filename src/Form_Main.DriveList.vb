@@ -14,8 +14,8 @@ Partial Public Class Form_Main
         Dim NewDrive As New DriveType
 
         Dim ModelCode As Integer
-        Dim ParaArray(,) As Parameter = New Parameter(255, 100) {}
-        Dim StatusArray(39) As Parameter
+        Dim ParaArray(,) As Parameter
+        Dim StatusArray() As Parameter
         Dim CurDriveAdd As Short
         ' This local shadows the field of the same name, so the group loop below starts at 0 for
         ' each drive and leaves the field used by double-click alone.
@@ -423,8 +423,7 @@ nextinv:
             ' sWorkPath is joined directly to the file name, so it must end with a path separator.
             ' OpenDocument hands the file to the desktop's opener; only an opener that cannot be
             ' started is reported by the catch below.
-            Dim UserGuideAfterProcess As String = sWorkPath & "MIC V6.0 User Guide.pdf"
-            OpenDocument(UserGuideAfterProcess)
+            OpenDocument(sWorkPath & "MIC V6.0 User Guide.pdf")
 
         Catch ex As Exception
             MessageBox.Show(Me, ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -449,7 +448,6 @@ nextinv:
     ''' </summary>
     Private Sub TreeView_DriveList_NodeMouseDoubleClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.TreeNodeMouseClickEventArgs) Handles TreeView_DriveList.NodeMouseDoubleClick
         Dim ConfirmResponse As DialogResult
-        Dim SetOnlineResult As Boolean
         Try
 
             ' Only group nodes (level 2) react. Root and drive nodes do nothing.
@@ -500,8 +498,7 @@ nextinv:
                         If Dialog_CommsSetting.DialogResult = Windows.Forms.DialogResult.OK Then
 
                             'Set to Online
-                            SetOnlineResult = SetOnline(True)
-                            If SetOnlineResult = False Then
+                            If SetOnline(True) = False Then
                                 SetOnline(False)
                             Else
 

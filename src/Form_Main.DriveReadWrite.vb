@@ -14,7 +14,7 @@ Partial Public Class Form_Main
     Private Sub ShowFuncCodeList(ByVal SelectedDrive As DriveType, ByVal Group As Short, ByVal ForceRefresh As Boolean)
 
         Dim idx As Short
-        Dim lstSubItem As New ListViewItem
+        Dim lstSubItem As ListViewItem
 
         ' The grid is rebuilt only when the group changes or ForceRefresh is set. The group is
         ' recorded before the rebuild, so a failed rebuild still counts as the displayed group.
@@ -171,7 +171,6 @@ Partial Public Class Form_Main
 
         Dim lvi As ListViewItem
         Dim PAddress As Short
-        Dim tmp As Integer
         Dim group1, group2, group3, group4 As Boolean
 
         Try
@@ -200,10 +199,10 @@ Partial Public Class Form_Main
 
             ' The return values are not used. Rows show whatever Drive(MonitorAddress1).Status
             ' holds after the reads.
-            If group1 Then tmp = ReadStatusPara(Drive(MonitorAddress1), 1)
-            If group2 Then tmp = ReadStatusPara(Drive(MonitorAddress1), 2)
-            If group3 Then tmp = ReadStatusPara(Drive(MonitorAddress1), 3)
-            If group4 Then tmp = ReadStatusPara(Drive(MonitorAddress1), 4)
+            If group1 Then ReadStatusPara(Drive(MonitorAddress1), 1)
+            If group2 Then ReadStatusPara(Drive(MonitorAddress1), 2)
+            If group3 Then ReadStatusPara(Drive(MonitorAddress1), 3)
+            If group4 Then ReadStatusPara(Drive(MonitorAddress1), 4)
 
             ListView_RunStatus.BeginUpdate()
             For Each lvi In ListView_RunStatus.Items
@@ -271,10 +270,9 @@ Partial Public Class Form_Main
                     Case Reset
                         nRetval = WriteControlWord(ControlDriveAddress, "2000", "0007")
                     Case SetCommsValue
-                        Dim tmp As String = Trim(NumericUpDown_SetValue.Text)
                         ' SetCommsValue sends the set-point box text to parameter (16, 0) of
                         ' CurrentControlDrive rather than ControlDriveAddress.
-                        nRetval = WriteFuncToINV(CurrentControlDrive, 16, 0, tmp) 'the value is written to parameter (010,0000)
+                        nRetval = WriteFuncToINV(CurrentControlDrive, 16, 0, Trim(NumericUpDown_SetValue.Text)) 'the value is written to parameter (010,0000)
                 End Select
 
                 ' &H50000 means the drive refuses the function, so retrying cannot succeed.

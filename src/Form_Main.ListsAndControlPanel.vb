@@ -97,7 +97,6 @@ Partial Public Class Form_Main
         If Dialog_Progress.Visible = True Then Exit Sub
         If ListView_Parameters.Items.Count <= 0 Then Exit Sub
         Dim iGrp As Short
-        Dim bOK As Boolean
         Dim iGrpIdx As Short
         Dim TimerEnabled As Boolean
         Try
@@ -117,8 +116,7 @@ Partial Public Class Form_Main
                             .Parity = CurrentParity
                             .StopBits = CurrentStopBits
                         End With
-                        bOK = SetOnline(True)
-                        If bOK = False Then
+                        If SetOnline(True) = False Then
                             SetOnline(False)
                         End If
                     End If
@@ -259,7 +257,6 @@ Partial Public Class Form_Main
                 ' non-digit and gives 0 if there is none, so "x12 abc" gives 12.
                 iAdd = CShort(Val(Mid(CStr(ComboBox_MonitorDrive1.SelectedItem), 2, 3)))
 
-                lvItem = New ListViewItem
                 ListView_RunStatus.Items.Clear()
 
                 i = 0
@@ -367,8 +364,6 @@ Partial Public Class Form_Main
                 Timer_ReadStatus_Counter = 0
             End If
 
-            Dim temp As String
-
             ' For 48, results 1 and 2 mark the drive as running and 3 as stopped. Any other result
             ' leaves isRunning as it was.
             iFault = ReadDriveFunc(CurrentDrive.Address, 48, 0)
@@ -404,8 +399,7 @@ Partial Public Class Form_Main
                     End If
                 Case Else
                     CurrentDrive.isActive = False
-                    temp = iFault.ToString("X4")
-                    ToolStripStatusLabel_AlarmText.Text = "<" & CurrentDrive.Desc & "> is in fault state, Code: " & temp
+                    ToolStripStatusLabel_AlarmText.Text = "<" & CurrentDrive.Desc & "> is in fault state, Code: " & iFault.ToString("X4")
             End Select
 
             ' A change of flash speed forces one read on this tick.
