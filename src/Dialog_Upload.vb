@@ -75,7 +75,7 @@ Public Class Dialog_Upload
             ' Characters 2 to 4 of the entry text give the drive address, e.g. "A012x" gives "012"
             ' and Val gives 12; with no leading digits there Val returns 0.
             DriveAddress = Val(Mid$(ComboBox_DriveList.Text, 2, 3))
-            Dim lv As ListViewItem               '声明一个新的ListViewItem对象
+            Dim lv As ListViewItem
             Me.ListView_Parameters.Items.Clear()    'Clear listview display
             Me.ListView_Parameters.Groups.Clear()
             Me.ListView_Parameters.GridLines = True

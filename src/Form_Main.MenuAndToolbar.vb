@@ -464,7 +464,7 @@ Partial Public Class Form_Main
     End Sub
 #End Region
 
-#Region " Toobar "
+#Region " Toolbar "
     Private Sub ToolStripButton_Open_Click(sender As Object, e As EventArgs) Handles ToolStripButton_Open.Click
         Try
             Dim bResume As Boolean
